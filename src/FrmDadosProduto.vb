@@ -1,0 +1,6 @@
+''' <summary>
+''' Combines with the Partial designer class, which builds the header controls.
+''' </summary>
+Public Class FrmDadosProduto
+
+End Class
