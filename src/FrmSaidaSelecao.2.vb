@@ -9,7 +9,7 @@ Partial Public Class FrmSaidaSelecao
     Public Sub arquivo_ini()
         Dim arquivoINI As String
         arquivoINI = nomeArquivoINI()
-        If File.Exists(arquivoINI) Then
+        If IO.File.Exists(arquivoINI) Then
             Exit Sub
         Else
             ' Runs only when the file is missing. An existing file is never rewritten, so edited

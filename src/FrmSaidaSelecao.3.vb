@@ -6,7 +6,6 @@ Partial Public Class FrmSaidaSelecao
     ''' Filled by buscar_endereco with the parts of the last free address it found.
     ''' </summary>
     Dim deposito_d, rua_d, predio_d, nivel_d, apto_d As Object
-    Dim nArea As Object
 
 
     ''' <summary>

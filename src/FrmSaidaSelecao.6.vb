@@ -5,12 +5,6 @@ Imports System.IO
 Partial Public Class FrmSaidaSelecao
     Inherits System.Windows.Forms.Form
 
-    Dim nRua
-    Dim nPredio
-    Dim nNivel
-    Dim nApto
-    Dim nCodprod
-
     ''' <summary>
     ''' Adds sQuantidade to the address with this idendereco. A negative value takes stock out.
     ''' </summary>

@@ -190,7 +190,7 @@ Partial Public Class FrmSaidaSelecao
 
             ' Deleting first leaves only this label in the file, even though the writer below
             ' opens in append mode. The folder must already exist, which the check above ensures.
-            File.Delete(strnomearquivo)
+            IO.File.Delete(strnomearquivo)
 
             ' This StreamWriter writes UTF-8 without a byte order mark, which is what ^CI28
             ' expects.
@@ -218,7 +218,7 @@ Partial Public Class FrmSaidaSelecao
 
                 ' Copies the saved file unchanged to sportaImpressora, so the printer receives the
                 ' raw ZPL. Overwrite is True so an existing target does not make the copy throw.
-                File.Copy(strnomearquivo, sportaImpressora, True)
+                IO.File.Copy(strnomearquivo, sportaImpressora, True)
 
                 ' Blocks the UI thread for half a second after sending.
                 Thread.Sleep(500)

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FrmDadosProduto
+Partial Class FrmPrametrosProdutos
     Inherits System.Windows.Forms.Form
 
     'Descartar substituições de formulário para limpar a lista de componentes.
@@ -22,7 +22,7 @@ Partial Class FrmDadosProduto
     'Não o modifique usando o editor de códigos.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmDadosProduto))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmPrametrosProdutos))
         Me.PictureBox2 = New System.Windows.Forms.PictureBox()
         Me.lbl_usuario_logado = New System.Windows.Forms.Label()
         Me.lbl_versao = New System.Windows.Forms.Label()
@@ -89,7 +89,7 @@ Partial Class FrmDadosProduto
         Me.PBCabecalho.TabIndex = 108
         Me.PBCabecalho.TabStop = False
         '
-        'FrmDadosProduto
+        'FrmPrametrosProdutos
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -100,7 +100,7 @@ Partial Class FrmDadosProduto
         Me.Controls.Add(Me.lbl_titulo)
         Me.Controls.Add(Me.PBCabecalho)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.Name = "FrmDadosProduto"
+        Me.Name = "FrmPrametrosProdutos"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Dados Logisticos"
         CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Combines with the Partial designer class, which builds the header controls.
 ''' </summary>
-Public Class FrmDadosProduto
+Public Class FrmPrametrosProdutos
 
 End Class

@@ -1,0 +1,3 @@
+Public Class FrmAbastecimentoPedidos
+
+End Class
