@@ -3,6 +3,8 @@
 -- load with `mariadb < db/ellenia.sql` (server: lower_case_table_names=1, sql_mode=NO_ENGINE_SUBSTITUTION).
 -- Re-runnable: every schema is dropped and made again; no users, products or stock are shipped.
 
+SET NAMES utf8mb4;
+
 DROP DATABASE IF EXISTS emidia;
 DROP DATABASE IF EXISTS fentania;
 DROP DATABASE IF EXISTS ellenia;

@@ -78,11 +78,16 @@ Friend Module Ui
         Disparar(controle, "OnKeyPress", New KeyPressEventArgs(tecla))
     End Sub
 
-    ''' <summary>Closes every open window and forgets the messages, so the next test starts clean.</summary>
+    ''' <summary>Closes every window and forgets the messages, so the next test starts clean.</summary>
     Public Sub Limpar()
         Run(Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                     f.Dispose()
+                Next
+                ' Hidden default instances (the login after it opens the menu) are not in OpenForms.
+                For Each campo In Telas.GetType().GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim f = TryCast(campo.GetValue(Telas), Form)
+                    If f IsNot Nothing Then f.Dispose()
                 Next
                 Mensagens.Clear()
                 Resposta = DialogResult.Yes
