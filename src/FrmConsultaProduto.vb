@@ -123,6 +123,8 @@ Public Class FrmConsultaProduto
 
         Dim ds As New DataSet
         da.Fill(ds, "customer")
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        dg_produtos.DataSource = Nothing
         dg_produtos.DataSource = ds
         dg_produtos.DataMember = "customer"
         dg_produtos.Refresh()

@@ -43,6 +43,8 @@ ORDER BY nomeparc"
         dcd.SelectCommand.Parameters.AddWithValue("@data_final", data_final)
         Dim dts As New DataSet
         dcd.Fill(dts, "customer")
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = dts
         ' DataMember must match the table name passed to Fill above.
         DataGridView1.DataMember = "customer"

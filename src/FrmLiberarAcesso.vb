@@ -89,6 +89,8 @@ Public Class FrmLiberarAcesso
         da.SelectCommand.Parameters.AddWithValue("@codusuario", txt_operador.Text)
         Dim ds As New DataSet()
         da.Fill(ds, "customer")
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = ds
         DataGridView1.DataMember = "customer"
         DataGridView1.Refresh()

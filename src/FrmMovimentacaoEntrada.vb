@@ -85,6 +85,8 @@ Public Class FrmMovimentacaoEntrada
         ' The table name must match the DataMember set below.
         sdp.Fill(dsp, "customer")
 
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = dsp
         DataGridView1.DataMember = "customer"
         DataGridView1.Refresh()

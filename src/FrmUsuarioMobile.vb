@@ -131,7 +131,7 @@ Public Class FrmUsuarioMobile
             comandoMySQl.Parameters.AddWithValue("@matricula", matriculaoperador)
             comandoMySQl.Parameters.AddWithValue("@nome", nomeoperador)
             comandoMySQl.Parameters.AddWithValue("@senha", senhaoperador)
-            comandoMySQl.Parameters.AddWithValue("@id", lbl_id.Text)
+            comandoMySQl.Parameters.AddWithValue("@id", txt_codoperador.Text)
             conexaoMySql.Close()
             conexaoMySql.Open()
 

@@ -16,16 +16,6 @@ Public Class MenuTests
         Ui.Limpar()
     End Sub
 
-    ''' <summary>Types the code and the password and presses Enter, as the user does.</summary>
-    Private Sub Logar(codigo As String, senha As String)
-        Dim login = Telas.FrmLogin
-        login.Show()
-        Achar(login, "textBoxUsuario").Text = codigo
-        Disparar(Achar(login, "textBoxUsuario"), "OnKeyUp", New KeyEventArgs(Keys.D7))
-        Achar(login, "textBoxSenha").Text = senha
-        Teclar(Achar(login, "textBoxSenha"), ChrW(13))
-    End Sub
-
     <Fact>
     Public Sub LocalUserReachesTheMenu()
         Ui.Run(Sub()

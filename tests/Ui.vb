@@ -11,6 +11,8 @@ Friend Module Ui
     Public Mensagens As New List(Of String)
     ''' <summary>The button pressed on the next message boxes.</summary>
     Public Resposta As DialogResult = DialogResult.Yes
+    ''' <summary>Looks at a window the program opens with ShowDialog; the window is closed afterwards.</summary>
+    Public AoAbrirModal As Action(Of Form)
 
     Public ReadOnly Property Telas As Global.ElleNia.My.MyProject.MyForms
         Get
@@ -41,6 +43,11 @@ Friend Module Ui
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Mensagens.Add(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
                 f.DialogResult = Resposta
+            ElseIf f.Modal AndAlso AoAbrirModal IsNot Nothing Then
+                Dim olhar = AoAbrirModal
+                AoAbrirModal = Nothing
+                olhar(f)
+                f.Close()
             End If
         Next
     End Sub
@@ -78,6 +85,29 @@ Friend Module Ui
         Disparar(controle, "OnKeyPress", New KeyPressEventArgs(tecla))
     End Sub
 
+    ''' <summary>Types the code and the password on the login and presses Enter, as the user does.</summary>
+    Public Sub Logar(codigo As String, senha As String)
+        Dim login = Telas.FrmLogin
+        login.Show()
+        Achar(login, "textBoxUsuario").Text = codigo
+        Disparar(Achar(login, "textBoxUsuario"), "OnKeyUp", New KeyEventArgs(Keys.D7))
+        Achar(login, "textBoxSenha").Text = senha
+        Teclar(Achar(login, "textBoxSenha"), ChrW(13))
+    End Sub
+
+    ''' <summary>Makes user 7, MARIA SOUZA, with every menu item granted, and logs her in: the menu is open.</summary>
+    Public Function Entrar() As Global.ElleNia.FrmMenuPrincipal
+        Db.Esvaziar("ellenia.tbt_usuario", "fentania.menu_usuario")
+        Db.Exec("INSERT INTO ellenia.tbt_usuario (id, nome, senha, id_sglinear, empresa, utiliza_wms, ativo) VALUES (7, 'MARIA SOUZA', 'abc', 0, 1, 1, 1)")
+        Db.Exec("INSERT INTO fentania.menu_usuario (idmenu, codusuario) SELECT id, 7 FROM fentania.menu")
+        Dim menu As Global.ElleNia.FrmMenuPrincipal = Nothing
+        Run(Sub()
+                Logar("7", "abc")
+                menu = Telas.FrmMenuPrincipal
+            End Sub)
+        Return menu
+    End Function
+
     ''' <summary>Closes every window and forgets the messages, so the next test starts clean.</summary>
     Public Sub Limpar()
         Run(Sub()
@@ -91,6 +121,23 @@ Friend Module Ui
                 Next
                 Mensagens.Clear()
                 Resposta = DialogResult.Yes
+                AoAbrirModal = Nothing
             End Sub)
     End Sub
 End Module
+
+''' <summary>A test that starts with user 7 logged in and the menu open, and closes every window at its end.</summary>
+Public MustInherit Class TesteComMenu
+    Implements IDisposable
+
+    Friend ReadOnly menu As Global.ElleNia.FrmMenuPrincipal
+
+    Protected Sub New()
+        Ui.Limpar()
+        menu = Ui.Entrar()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Limpar()
+    End Sub
+End Class
