@@ -180,9 +180,7 @@ Public Class FrmCriarEndereco
     End Sub
 
     Public Sub criar_endereco(ByVal area As String, ByVal codprod As String, ByVal quantidade As String, ByVal empresa As String, ByVal vrua As String, ByVal vpredio As String, ByVal vapto As String)
-        ' Inserts at most one row. The SELECT only supplies the row count, so if no row with rua
-        ' 70 and area 'V' exists, nothing is inserted. NIVEL is always 0, matching the suggested
-        ' level shown on the form.
+        ' Inserts one row. NIVEL is always 0, matching the suggested level shown on the form.
         Dim lsComando = "INSERT INTO fentania.endereco
                                     (DEPOSITO,
                                     CODPROD,
@@ -197,7 +195,7 @@ Public Class FrmCriarEndereco
                                     SITUACAO,
                                     BLOQUEIO, area)
                                     SELECT @empresa, @codprod, @rua,@predio,0, @apto, 'AP',1,1, @tipo, 'O', 'N',@area " &
-                                    "FROM fentania.endereco WHERE rua = 70 and area = 'V' limit 1"
+                                    "FROM dual"
         conexaoMySql = New MySqlConnection(stringConexao)
         comandoMySQl = New MySqlCommand(lsComando, conexaoMySql)
         comandoMySQl.Parameters.AddWithValue("@empresa", empresa)

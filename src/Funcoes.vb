@@ -442,11 +442,10 @@ Module Funcoes
 
                             If CAPACIDADEPICKING < CDbl(nQt) Then 'Se a capacidade for menor que a quantidade do endereço, será retirado de apenas uma endereço e em apenas um ciclo a quantidade do picking
 
-                                Abastecimento = Abastecimento + CAPACIDADEPICKING
                                 AtualizaEndereco(nQt - CAPACIDADEPICKING, deposito, False)
                                 ' Passing "N" makes saida_endereco only record the movement. The
                                 ' reserve's stock change is done by AtualizaEndereco.
-                                saida_endereco(idendereco_1, necessidade, "SA", "N")
+                                saida_endereco(idendereco_1, necessidade - Abastecimento, "SA", "N")
                                 Dim varResto As Double
                                 varResto = necessidade - Abastecimento
                                 AtualizaEndereco(nQt - varResto, deposito, False)
@@ -473,8 +472,10 @@ Module Funcoes
                                     ' nothing moved yet and a reserve of 40, Abastecimento becomes
                                     ' 40 and the next row is asked for the remaining 10.
                                     Abastecimento = Abastecimento + nQt
-                                    AtualizaEndereco(nQt, deposito, True)
+                                    ' The movement is recorded while the reserve still holds the
+                                    ' product; releasing it sets its codprod to 0.
                                     saida_endereco(idendereco_1, nQt, "SA", "N")
+                                    AtualizaEndereco(nQt, deposito, True)
                                     ' Each reserve row used gets its own service order, from that
                                     ' reserve to the picking found earlier (NovoidEndereco), all
                                     ' under the same transaction number.
@@ -777,10 +778,11 @@ Module Funcoes
             ' this matches nothing.
             varComandoSQL = varComandoSQL & " QT = 0, CODPROD = 0, DTVAL = NULL, SITUACAO = 'L' "
         Else
-            ' Qt is not wrapped in ifnull here, so a NULL Qt stays NULL. The amount is written
-            ' into the SQL text through a current-culture conversion, so only whole numbers give
-            ' the same statement in every culture; 70 gives " Qt = Qt - 70".
-            varComandoSQL = varComandoSQL & " Qt = Qt - " & sQuantidade
+            ' The reserve is left with the quantity fnAbastecer passes, what it held less what
+            ' was taken. The amount is written into the SQL text through a current-culture
+            ' conversion, so only whole numbers give the same statement in every culture; 70
+            ' gives " Qt = 70".
+            varComandoSQL = varComandoSQL & " Qt = " & sQuantidade
         End If
         Try
             ' The row to change is taken from the module fields nRua, nPredio, nNivel, nApto,

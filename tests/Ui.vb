@@ -46,8 +46,11 @@ Friend Module Ui
             ElseIf f.Modal AndAlso AoAbrirModal IsNot Nothing Then
                 Dim olhar = AoAbrirModal
                 AoAbrirModal = Nothing
-                olhar(f)
-                f.Close()
+                ' Run from the message loop, not this tick, so the boxes it opens are answered too.
+                f.BeginInvoke(Sub()
+                                  olhar(f)
+                                  If Not f.IsDisposed Then f.Close()
+                              End Sub)
             End If
         Next
     End Sub
