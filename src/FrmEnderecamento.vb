@@ -8,7 +8,7 @@ Imports MySql.Data.MySqlClient
 Imports System.Net
 
 Public Class FrmEnderecamento
-    Public cnSankhya As New OleDb.OleDbConnection()
+    Public cnSankhya As OleDb.OleDbConnection
     Dim file As System.IO.StreamWriter
     Dim nome_arquivo_ini As String = nomeArquivoINI()
 
@@ -171,7 +171,10 @@ Public Class FrmEnderecamento
         Try
             If args(1) = "A" Then
                 imprimir("~JC")
-                Me.Dispose()
+                ' Under Mono a form closed while it loads breaks the Show that opened it, so the close
+                ' waits for the load to end; alignment is all that the A start does.
+                Me.BeginInvoke(New MethodInvoker(AddressOf Close))
+                Exit Sub
 
             End If
 
@@ -255,6 +258,8 @@ Public Class FrmEnderecamento
     Sub verifica_reimpressao()
 
         Dim coleta
+        ' The loop's own reader: LerNomeSK and frnEtiqueta replace the form's connection and reader.
+        Dim conexaoMySql As MySqlConnection, leitorDataReader As MySqlDataReader
         Dim criterio As String
         criterio = String.Format("SELECT en.codprod, en.descricao, en.embalagem, 
                                             en.deposito, en.rua, en.predio, 
@@ -820,9 +825,8 @@ Public Class FrmEnderecamento
                                        "predio " & predio1 &
                                        "nivel " & nivel1 &
                                        "apto " & apto1)
-                    Dim retorno_x = alocar_produto(rua1, predio1, nivel1, apto1, codprod, quantidade, idendereco, deposito1, numempresa)
-
-                    If retorno_x = True Then
+                    ' Rua 88 is used only when it has a free address; the picking or a virtual one follows.
+                    If var_encontrado_endereco = "S" AndAlso alocar_produto(rua1, predio1, nivel1, apto1, codprod, quantidade, idendereco, deposito1, numempresa) = True Then
                         frnEtiqueta()
                     End If
                 Catch ex As Exception
@@ -943,7 +947,8 @@ Public Class FrmEnderecamento
     End Sub
     Sub fn_btn_sim()
         imprimir(txt_etiqueta_zpl.Text)
-        Me.Close()
+        ' Waits for the load to end, as in the A start.
+        Me.BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 
     Private Sub btn_nao_Click(sender As Object, e As EventArgs) Handles btn_nao.Click
@@ -1051,7 +1056,7 @@ Public Class FrmEnderecamento
     Sub criar_endereco(area As String, codprod As String, quantidade As String, empresa As String)
 
         Dim criterio As String
-        criterio = "INSERT INTO fentania.endereco
+        criterio = String.Format("INSERT INTO fentania.{0}
                                     (DEPOSITO,
                                     CODPROD,
                                     RUA,
@@ -1064,7 +1069,7 @@ Public Class FrmEnderecamento
                                     CODARMAZENAGEM,
                                     SITUACAO,
                                     BLOQUEIO, area)
-                                    SELECT @empresa, @codprod, 70,1,0, MAX(apto)+1, 'AP',1,1, @armazenagem, 'O', 'N','V' FROM fentania.endereco WHERE rua = 70 and area = 'V'"
+                                    SELECT @empresa, @codprod, 70,1,0, MAX(apto)+1, 'AP',1,1, @armazenagem, 'O', 'N','V' FROM fentania.{0} WHERE rua = 70 and area = 'V'", tabela_endereco)
 
 
         conexaoMySql = New MySqlConnection(stringConexao)
@@ -1429,10 +1434,10 @@ Public Class FrmEnderecamento
     Function imprimir(comando As String)
 
         Dim idnomeArquivo As String = idcoleta + vseqcoleta
-        If System.IO.Directory.Exists("impressao\carregamentos\" & idnomeArquivo) Then
+        If System.IO.Directory.Exists(Application.StartupPath & "\impressao\carregamentos\" & idnomeArquivo) Then
 
         Else
-            System.IO.Directory.CreateDirectory("impressao\carregamentos\" & idnomeArquivo)
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\impressao\carregamentos\" & idnomeArquivo)
 
         End If
 
