@@ -12,6 +12,8 @@ Partial Public Class FrmSaidaSelecao
     ''' exit and entry of the operation shares it.
     ''' </summary>
     Public Sub transferir()
+        ' The reserve loops keep their own reader: the helpers they call replace the form's.
+        Dim conexaoMySql As MySqlConnection, leitorDataReader As MySqlDataReader
 
         ' True only when the type 1 or type 2 lookup found a real address. Both branches refuse to
         ' move stock otherwise.
@@ -521,8 +523,8 @@ Partial Public Class FrmSaidaSelecao
                                             ' 5 and a row of 10, contQT becomes 15.
                                             contQT = CDbl(contQT) + nQt
                                             'como ja possuo a capacidade do picking 
-                                            AtualizaEndereco(nQt, novoDeposito, True)
                                             saida_endereco(idEnderecoOrigem, nQt, "SA", "N")
+                                            AtualizaEndereco(nQt, novoDeposito, True)
                                             gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                             imprimir_volume(NovoidEndereco, 5)
                                         End If
@@ -687,15 +689,15 @@ Partial Public Class FrmSaidaSelecao
                                             If CDbl(QTSaidaRestante) < CDbl(nQt) Then
                                                 contQT = CDbl(QTSaidaRestante)
                                                 AtualizaEndereco(CDbl(QTSaidaRestante), novoDeposito, False)
-                                                saida_endereco(idEnderecoOrigem, QTSaidaRestante, "SP", "S")
+                                                saida_endereco(idEnderecoOrigem, QTSaidaRestante, "SP", "N")
                                                 gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                                 imprimir_volume(NovoidEndereco, 6)
                                                 Exit While
                                             Else
                                                 contQT = CDbl(contQT) + nQt
                                                 'como ja possuo a capacidade do picking 
-                                                AtualizaEndereco(nQt, novoDeposito, True)
                                                 saida_endereco(idEnderecoOrigem, nQt, "SP", "N")
+                                                AtualizaEndereco(nQt, novoDeposito, True)
                                                 gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                                 imprimir_volume(NovoidEndereco, 6)
                                             End If
@@ -712,9 +714,8 @@ Partial Public Class FrmSaidaSelecao
                         End While
 
                         ' The exits above are written per source row, but the picking gets a
-                        ' single update and a single "EP" entry for the total in contQT. For that
-                        ' reason this step must stay after the loop.
-                        AtualizaPicking(contQT, novoDeposito, True, NovoidEndereco)
+                        ' single "EP" entry for the total in contQT. For that reason this step
+                        ' must stay after the loop.
 
                         entrada_endereco(NovoidEndereco, contQT, "EP")
 
@@ -724,8 +725,11 @@ Partial Public Class FrmSaidaSelecao
                     Else
                         ' For type 5 this is where the picking is credited, with the total
                         ' accumulated in the reserve loop.
-                        AtualizaPicking(contQT, novoDeposito, True, NovoidEndereco)
                         entrada_endereco(NovoidEndereco, contQT, "EP")
+                        If existe = "S" Then
+                            MsgBox("Executado com Sucesso", MsgBoxStyle.Exclamation, "Sucesso")
+                            limpar_campos()
+                        End If
                     End If
 
                     ' existe is "S" only when a reserve query read at least one row. For types

@@ -174,9 +174,9 @@ Partial Public Class FrmSaidaSelecao
 
         End If
 
-        If Directory.Exists("impressao\carregamentos\" & idendereco) Then
+        If Directory.Exists(Application.StartupPath & "\impressao\carregamentos\" & idendereco) Then
         Else
-            Directory.CreateDirectory("impressao\carregamentos\" & idendereco)
+            Directory.CreateDirectory(Application.StartupPath & "\impressao\carregamentos\" & idendereco)
         End If
 
         ' Printing is on unless the INI says otherwise. The missing-key default is "SIM", and the

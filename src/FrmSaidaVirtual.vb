@@ -110,6 +110,8 @@ Public Class FrmSaidaVirtual
         ' The table name "customer" must match the DataMember set on the grid.
         comandoMySQLAdapter.Fill(DS, "customer")
 
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = DS
 
         DataGridView1.DataMember = "customer"
