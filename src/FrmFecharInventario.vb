@@ -90,7 +90,6 @@ Public Class FrmFecharInventario
             If DataGridView1.Rows(i).Cells("Diferenca").Value > "0" Then
                 DataGridView1.Rows(i).DefaultCellStyle.BackColor = Color.Green
                 DataGridView1.Rows(i).DefaultCellStyle.ForeColor = Color.White
-                DataGridView1.Rows(i).Cells(0).Value = True
                 DataGridView1.Rows(i).Cells(0).ReadOnly = True
             End If
 
@@ -206,9 +205,8 @@ Public Class FrmFecharInventario
         ' the message loop is blocked.
         lbl_status.Refresh()
 
-        ' Only products with at least one status 'O' row are posted. Picking and Pulmao here sum
-        ' only status 'D' rows with contador 1, not the 'O' rows the grid uses, so the posted
-        ' difference can differ from the one shown. Example: 'D'/contador 1 rows of 40 (AP) and 60
+        ' Only products with at least one status 'O' row are posted. Picking and Pulmao sum the
+        ' closed ('O') count rows, as the grid shows them. Example: closed rows of 40 (AP) and 60
         ' (AE) with Antes 90 post a difference of 10.
         sql = "SELECT relinventario.*, (relinventario.picking + relinventario.pulmao)-relinventario.antes diferenca FROM(
                                 SELECT DISTINCT
@@ -216,7 +214,7 @@ Public Class FrmFecharInventario
                                        IFNULL((SELECT   SUM(E.QT) TOTAL_PICKING
                                             FROM inventario E
                                            WHERE     E.TIPOENDER = 'AP'
-                                                 AND E.STATUS = 'D'
+                                                 AND E.STATUS = 'O'
                                                  AND e.codprod = inv.codprod
                                                  AND e.contador = 1
                                         GROUP BY E.CODPROD),0)
@@ -224,7 +222,7 @@ Public Class FrmFecharInventario
                                        IFNULL((SELECT   SUM(E.QT) TOTAL_PULMAO
                                             FROM fentania.inventario E
                                            WHERE     E.TIPOENDER = 'AE'
-                                                 AND E.STATUS = 'D'
+                                                 AND E.STATUS = 'O'
                                                  AND inv.codprod = E.CODPROD
                                                  AND e.contador = 1
                                         GROUP BY e.CODPROD),0)
@@ -514,6 +512,9 @@ Public Class FrmFecharInventario
                                           AND i.NIVEL = @nivel
                                           AND i.APTO = @apto"
 
+                ' Its own connection, as in the reserve pass: the outer reader holds the other one.
+                conexaoMySql1 = New MySqlConnection(stringConexao)
+                conexaoMySql1.Open()
                 Dim comando1 As New MySqlCommand(sql1, conexaoMySql1)
                 comando1.Parameters.AddWithValue("@deposito", deposito)
                 comando1.Parameters.AddWithValue("@rua", rua)

@@ -120,6 +120,8 @@ Public Class FrmSituacaoInventario
         Dim ds As DataSet = New DataSet
         dr.Fill(ds, "customer")
 
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = ds
         DataGridView1.DataMember = "customer"
         DataGridView1.Refresh()
@@ -137,7 +139,8 @@ Public Class FrmSituacaoInventario
         DataGridView1.Columns("codprod").ReadOnly = False
         ' The hidden original values stay in each row because CellEndEdit compares against them.
         DataGridView1.Columns("CodprodOriginal").Visible = False
-        DataGridView1.Columns("qtOriginal").Visible = False
+        ' Spelled as the query's alias: Mono looks columns up by exact name.
+        DataGridView1.Columns("QtOriginal").Visible = False
         DataGridView1.Columns("qt").DefaultCellStyle.ForeColor = Color.Green
         ' Once rows are shown the filters are locked, so LADO, TIPOENDER and the combo texts read
         ' later by the closing checks match the grid. btn_cancelar unlocks them. With no rows the
@@ -166,11 +169,24 @@ Public Class FrmSituacaoInventario
 
 
         For i = 0 To Me.DataGridView1.Rows.Count - 1
-            If Not (DataGridView1.Rows(i).Cells(dgvSelecao.Index).Value Is DBNull.Value) Then
+            If DataGridView1.Rows(i).Cells(dgvSelecao.Index).Value = True Then
 
                 ' VB's / divides as Double, so row 5 of 20 gives 25.
                 razao = i / numero_total_linhas * 100
 
+                ' A ticked address of this round is closed: status O is what Fechar Inventário
+                ' counts as finished. It is keyed like the count update of CellEndEdit.
+                Dim linha = DataGridView1.Rows(i)
+                conexaoMySql = New MySqlConnection(stringConexao)
+                comandoMySQl = New MySqlCommand("update emidia.inventario set status = 'O' where rua = @rua and predio = @predio and nivel = @nivel and apto = @apto and contador = @contador", conexaoMySql)
+                comandoMySQl.Parameters.AddWithValue("@rua", linha.Cells("rua").Value)
+                comandoMySQl.Parameters.AddWithValue("@predio", linha.Cells("predio").Value)
+                comandoMySQl.Parameters.AddWithValue("@nivel", linha.Cells("nivel").Value)
+                comandoMySQl.Parameters.AddWithValue("@apto", linha.Cells("apto").Value)
+                comandoMySQl.Parameters.AddWithValue("@contador", linha.Cells("contador").Value)
+                conexaoMySql.Open()
+                comandoMySQl.ExecuteNonQuery()
+                conexaoMySql.Close()
             End If
         Next
 
