@@ -91,20 +91,19 @@ Public Class FrmPrametrosProdutos
             Exit Sub
         End If
 
-        Dim sql As String = "UPDATE fentania.dados_logisticos2 SET wmsarea = @wmsarea, wmsselecao = @wmsselecao WHERE codprod = @codprod AND codfilial = @codfilial"
         Try
             conexaoMySql = New MySqlConnection(stringConexao)
+            comandoMySQl = New MySqlCommand("UPDATE fentania.dados_logisticos2 SET wmsarea = @wmsarea, wmsselecao = @wmsselecao WHERE codprod = @codprod AND codfilial = @codfilial", conexaoMySql)
+            comandoMySQl.Parameters.AddWithValue("@codprod", txt_codprod.Text)
+            comandoMySQl.Parameters.AddWithValue("@codfilial", txt_filial.Text)
+            comandoMySQl.Parameters.AddWithValue("@wmsarea", cb_area.Text.Split("-")(0))
+            comandoMySQl.Parameters.AddWithValue("@wmsselecao", If(ck_selecao.Checked, "S", "N"))
             conexaoMySql.Open()
-            For i = 1 To 2
-                comandoMySQl = New MySqlCommand(sql, conexaoMySql)
-                comandoMySQl.Parameters.AddWithValue("@codprod", txt_codprod.Text)
-                comandoMySQl.Parameters.AddWithValue("@codfilial", txt_filial.Text)
-                comandoMySQl.Parameters.AddWithValue("@wmsarea", cb_area.Text.Split("-")(0))
-                comandoMySQl.Parameters.AddWithValue("@wmsselecao", If(ck_selecao.Checked, "S", "N"))
-                ' A product without parameters for this filial gets its row.
-                If comandoMySQl.ExecuteNonQuery() > 0 Then Exit For
-                sql = "INSERT INTO fentania.dados_logisticos2 (codprod, codfilial, wmsarea, wmsselecao) VALUES (@codprod, @codfilial, @wmsarea, @wmsselecao)"
-            Next
+            ' A product without parameters for this filial gets its row.
+            If comandoMySQl.ExecuteNonQuery() = 0 Then
+                comandoMySQl.CommandText = "INSERT INTO fentania.dados_logisticos2 (codprod, codfilial, wmsarea, wmsselecao) VALUES (@codprod, @codfilial, @wmsarea, @wmsselecao)"
+                comandoMySQl.ExecuteNonQuery()
+            End If
             MsgBox("Dados gravados com sucesso", MsgBoxStyle.Information)
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)

@@ -74,11 +74,8 @@ Public Class MenuTests
     Public Sub ManutencaoEnderecoStartsTheSuiteProgram()
         Dim chamadas = Path.Combine(Application.StartupPath, "wms", "chamadas.txt")
         File.Delete(chamadas)
-        Db.Exec("INSERT INTO fentania.menu_usuario (idmenu, codusuario) SELECT id, 7 FROM fentania.menu")
-        Ui.Run(Sub()
-                   Logar("7", "abc")
-                   Telas.FrmMenuPrincipal.ManutençãoEndereçoToolStripMenuItem.PerformClick()
-               End Sub)
+        Dim menu = Ui.Entrar()
+        Ui.Run(Sub() menu.ManutençãoEndereçoToolStripMenuItem.PerformClick())
         For i = 1 To 100
             If File.Exists(chamadas) Then Exit For
             Threading.Thread.Sleep(100)

@@ -3,14 +3,12 @@ Imports System.Runtime.ExceptionServices
 
 ''' <summary>
 ''' Drives the program's forms from one thread, as the program itself does (its default form
-''' instances belong to the thread that made them), and answers its message boxes.
+''' instances belong to the thread that made them), and answers Yes to its message boxes.
 ''' </summary>
 Friend Module Ui
     Private alvo As Control
     ''' <summary>The text of every message box shown since the last Limpar.</summary>
     Public Mensagens As New List(Of String)
-    ''' <summary>The button pressed on the next message boxes.</summary>
-    Public Resposta As DialogResult = DialogResult.Yes
     ''' <summary>Looks at a window the program opens with ShowDialog; the window is closed afterwards.</summary>
     Public AoAbrirModal As Action(Of Form)
 
@@ -42,7 +40,7 @@ Friend Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Mensagens.Add(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
-                f.DialogResult = Resposta
+                f.DialogResult = DialogResult.Yes
             ElseIf f.Modal AndAlso AoAbrirModal IsNot Nothing Then
                 Dim olhar = AoAbrirModal
                 AoAbrirModal = Nothing
@@ -123,7 +121,6 @@ Friend Module Ui
                     If f IsNot Nothing Then f.Dispose()
                 Next
                 Mensagens.Clear()
-                Resposta = DialogResult.Yes
                 AoAbrirModal = Nothing
             End Sub)
     End Sub
