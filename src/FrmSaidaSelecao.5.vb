@@ -541,9 +541,9 @@ Partial Public Class FrmSaidaSelecao
                         End While
                     End If
 
-                    ' This is a separate If, not an ElseIf of type 5. Type 5, and any type other
-                    ' than 1 to 6, falls into the Else at 629, which writes the picking entry with
-                    ' whatever contQT reached. For types other than 5 that is still 0.
+                    ' This is a separate If, not an ElseIf of type 5. Type 5 falls into the ElseIf
+                    ' below, which writes the picking entry with whatever contQT reached; any type
+                    ' other than 1 to 6 writes nothing.
                     If CDbl(txt_tipo_operacao.Text) = 6 Then
                         Dim s2 As String
                         Dim novoQT
@@ -686,10 +686,11 @@ Partial Public Class FrmSaidaSelecao
                                             ' the loop ends at once. For example, with a request
                                             ' of 12 and a row of 20, 12 is moved and no further
                                             ' rows are read.
-                                            If CDbl(QTSaidaRestante) < CDbl(nQt) Then
+                                            Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
+                                            If novoQTSaidaRestante < CDbl(nQt) Then
                                                 contQT = CDbl(QTSaidaRestante)
-                                                AtualizaEndereco(CDbl(QTSaidaRestante), novoDeposito, False)
-                                                saida_endereco(idEnderecoOrigem, QTSaidaRestante, "SP", "N")
+                                                AtualizaEndereco(novoQTSaidaRestante, novoDeposito, False)
+                                                saida_endereco(idEnderecoOrigem, novoQTSaidaRestante, "SP", "N")
                                                 gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                                 imprimir_volume(NovoidEndereco, 6)
                                                 Exit While
@@ -722,7 +723,7 @@ Partial Public Class FrmSaidaSelecao
                         MsgBox("Executado com Sucesso", MsgBoxStyle.Exclamation, "Sucesso")
                         limpar_campos()
 
-                    Else
+                    ElseIf CDbl(txt_tipo_operacao.Text) = 5 Then
                         ' For type 5 this is where the picking is credited, with the total
                         ' accumulated in the reserve loop.
                         entrada_endereco(NovoidEndereco, contQT, "EP")

@@ -120,16 +120,27 @@ Public Class SaidaTests
     End Sub
 
     <Fact>
-    Public Sub PulmaoParaSelecaoDrainsTheReservesOrTakesPartOfTheFirst()
+    Public Sub PulmaoParaSelecaoDrainsTheReservesOrTakesWhatIsMissingFromTheNext()
         Transferir("6", "", "70", "15")
         Assert.Equal("101:35 102:5 103:0 104:0 105:0 106:0 107:4", Quantidades())
         Assert.Equal("105:70:SP:6 106:70:SP:9 101:70:EP:15", Movimentos())
         UmaTransacao()
-        Db.Exec("UPDATE fentania.endereco SET codprod = 70, qt = 9, situacao = 'O' WHERE idendereco = 106")
+        Db.Exec("UPDATE fentania.endereco SET codprod = 70, qt = IF(idendereco = 105, 6, 9), situacao = 'O' WHERE idendereco IN (105, 106)")
         Db.Esvaziar("fentania.movend")
-        Transferir("6", "", "70", "4")
-        Assert.Equal("101:39 102:5 103:0 104:0 105:0 106:5 107:4", Quantidades())
-        Assert.Equal("106:70:SP:4 101:70:EP:4", Movimentos())
+        Transferir("6", "", "70", "10")
+        Assert.Equal("101:45 102:5 103:0 104:0 105:0 106:5 107:4", Quantidades())
+        Assert.Equal("105:70:SP:6 106:70:SP:4 101:70:EP:10", Movimentos())
+    End Sub
+
+    <Fact>
+    Public Sub Type7HasNoTransferAndWritesNothing()
+        Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, qt, area, tipoender, situacao, bloqueio) VALUES (108, 1, 20, 1, 1, 1, 70, 5, 'Q', 'AP', 'O', 'N')")
+        Transferir("6", "", "70", "3")
+        Db.Esvaziar("fentania.movend")
+        Transferir("7", "", "70", "2")
+        Assert.Equal("Sem Endereços de Pulmão para este processo", Mensagens.Last())
+        Assert.Equal("101:23 102:5 103:0 104:0 105:3 106:9 107:4 108:5", Quantidades())
+        Assert.Equal("", Movimentos())
     End Sub
 
     <Fact>
