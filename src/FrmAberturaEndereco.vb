@@ -202,6 +202,10 @@ Public Class FrmAberturaEndereco
         btn_criar.Enabled = True
     End Sub
 
+    Private Sub btn_fechar_Click(sender As Object, e As EventArgs) Handles btn_fechar.Click
+        Me.Close()
+    End Sub
+
 
     Private Function Validadados() As Boolean
 

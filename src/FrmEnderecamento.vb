@@ -640,6 +640,7 @@ Public Class FrmEnderecamento
                                             WHERE  AREA <> 'P' 
                                                    AND tipoender = 'AE'
                                                    and area = @area
+                                                   AND situacao = 'L'
                                                    and deposito = @numempresa
                                                    and (codarmazenagem = @armazenagem or -1 = -1)
                                                    group by rua, predio, nivel, apto, deposito

@@ -493,10 +493,12 @@ Public Class FrmEtiquetaPulmao
                     AND e.predio  <= {3}
                     AND e.apto    >= {4}
                     AND e.apto    <= {5}
+                    AND e.nivel   >= {9}
+                    AND e.nivel   <= {10}
                     AND e.tipoender = 'AE'
                     AND e.deposito = {6}
                     {7}
-                    {8}", nu_rua_ini.Value, nu_rua_fin.Value, nu_predio_ini.Value, ru_predio_fin.Value, nu_apto_ini.Value, nu_apto_fin.Value, NumericUpDown7.Value, clausula_lado, ordenacao)
+                    {8}", nu_rua_ini.Value, nu_rua_fin.Value, nu_predio_ini.Value, ru_predio_fin.Value, nu_apto_ini.Value, nu_apto_fin.Value, NumericUpDown7.Value, clausula_lado, ordenacao, nu_nivel_ini.Value, nu_nivel_fin.Value)
 
 
         conexaoMySql = New MySqlConnection(stringConexao)

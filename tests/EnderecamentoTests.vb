@@ -41,6 +41,14 @@ Public Class EnderecamentoTests
     End Sub
 
     <Fact>
+    Public Sub ASecondPalletOfAreaAGoesToTheNextFreeAddress()
+        Db.Exec("UPDATE fentania.endereco2 SET codprod = 50, qt = 40, situacao = 'O' WHERE rua = 30 AND nivel = 1")
+        Db.Exec("INSERT INTO fentania.entrada_ws2 (idcoleta, seqcoleta, codprod, qt) VALUES (782, 444, 50, 15)")
+        Enderecar()
+        Assert.Equal("1:50:40:O 2:50:15:O", Db.Valor("SELECT group_concat(concat_ws(':', nivel, codprod, qt, situacao) ORDER BY nivel SEPARATOR ' ') FROM fentania.endereco2 WHERE rua = 30"))
+    End Sub
+
+    <Fact>
     Public Sub ReprintsAPalletAskedFor()
         Db.Exec("INSERT INTO fentania.entrada_ws2 (idcoleta, seqcoleta, codprod, qt, processado, reimpressao) VALUES (778, 222, 50, 10, 'S', 'S')")
         Db.Exec("INSERT INTO fentania.enderecamento2 (codprod, descricao, rua, predio, nivel, apto, qt, numcoleta, numsequencia, endereco) VALUES (50, '', 30, 1, 1, 1, 10, 778, 222, '04.0030.0001.01.0001')")

@@ -39,6 +39,16 @@ Public Class EnderecoTests
     End Sub
 
     <Fact>
+    Public Sub AberturaFecharClosesTheWindow()
+        Ui.Run(Sub()
+                   menu.AberturaDeEndereçoToolStripMenuItem.PerformClick()
+                   Dim tela = Telas.FrmAberturaEndereco
+                   Clicar(tela.btn_fechar)
+                   Assert.True(tela.IsDisposed)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EtiquetaPickingListsByRangeOrProductAndPrintsEachRow()
         Db.Exec("INSERT INTO sglinx.es1p (es1_cod, es1_desc) VALUES (60, 'MAMAO'), (61, 'MELAO')")
         Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, tipoender, area) VALUES " &
@@ -67,7 +77,7 @@ Public Class EnderecoTests
     End Sub
 
     <Fact>
-    Public Sub EtiquetaPulmaoListsTheReservesAndPrintsThem()
+    Public Sub EtiquetaPulmaoListsTheReservesOfTheRangeAndPrintsThem()
         Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, tipoender, area) VALUES " &
                 "(21, 1, 8, 1, 1, 1, 0, 'AE', 'A'), (22, 1, 8, 1, 2, 1, 5, 'AE', 'A'), (23, 1, 8, 1, 0, 1, 60, 'AP', 'B')")
         Ui.Run(Sub()
@@ -77,14 +87,16 @@ Public Class EnderecoTests
                    tela.nu_rua_ini.Value = 8 : tela.nu_rua_fin.Value = 8
                    tela.nu_predio_ini.Value = 1 : tela.ru_predio_fin.Value = 1
                    tela.nu_apto_ini.Value = 1 : tela.nu_apto_fin.Value = 1
+                   tela.nu_nivel_ini.Value = 2 : tela.nu_nivel_fin.Value = 2
                    tela.RadioButton5.Checked = True
                    Clicar(tela.Button2)
-                   Assert.Equal(2, tela.DataGridView1.RowCount)
-                   Assert.Equal(2, tela.dg_impressao.RowCount)
+                   Assert.Equal(1, tela.DataGridView1.RowCount)
+                   Assert.Equal(1, tela.dg_impressao.RowCount)
                    Clicar(tela.Button3)
                End Sub)
         Dim zpl = File.ReadAllText("impressora.zpl")
         Assert.Contains("^FDEndereço Pulmão^FS", zpl)
         Assert.Contains("^FD   000022^FS", zpl)
+        Assert.DoesNotContain("000021", zpl)
     End Sub
 End Class
