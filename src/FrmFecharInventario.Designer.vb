@@ -234,6 +234,7 @@ Partial Class FrmFecharInventario
         'btn_fechar
         '
         Me.btn_fechar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btn_fechar.Enabled = False
         Me.btn_fechar.Location = New System.Drawing.Point(663, 391)
         Me.btn_fechar.Name = "btn_fechar"
         Me.btn_fechar.Size = New System.Drawing.Size(125, 37)

@@ -60,6 +60,8 @@ Public Class FrmFecharInventario
 
         ' The table name given to Fill must match DataMember below, or the grid binds nothing.
         comando.Fill(ds, "customer")
+        ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
+        DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = ds
         DataGridView1.DataMember = "customer"
         DataGridView1.Refresh()

@@ -54,7 +54,7 @@ Public Class AdminTests
                    Assert.Equal(3, tela.DataGridView1.RowCount)
 
                    tela.DataGridView1.CurrentCell = tela.DataGridView1.Rows(1).Cells("nome")
-                   tela.EditarToolStripMenuItem.PerformClick()
+                   tela.DataGridView1.ContextMenuStrip.Items("EditarToolStripMenuItem").PerformClick()
                    Assert.Equal("JOAO", tela.txt_novo_operador.Text)
                    tela.txt_novo_operador.Text = "JOAO PAULO"
                    Clicar(tela.btn_gravar)

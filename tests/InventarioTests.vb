@@ -93,8 +93,11 @@ Public Class InventarioTests
                    Dim tela = Telas.FrmFecharInventario
                    Clicar(tela.btn_carregar)
                    Assert.False(tela.btn_fechar.Enabled)
+                   Assert.StartsWith("Este inventário não pode ser fechado", Mensagens.Last())
+                   Db.Exec("UPDATE fentania.inventario SET status = 'O' WHERE status = 'A'")
+                   Clicar(tela.btn_carregar)
+                   Assert.True(tela.btn_fechar.Enabled)
                End Sub)
-        Assert.StartsWith("Este inventário não pode ser fechado", Mensagens.Last())
     End Sub
 
     <Fact>
@@ -105,6 +108,7 @@ Public Class InventarioTests
         Ui.Run(Sub()
                    menu.FecharInventárioToolStripMenuItem.PerformClick()
                    Dim tela = Telas.FrmFecharInventario
+                   Assert.False(tela.btn_fechar.Enabled)
                    Clicar(tela.btn_carregar)
                    Dim linhas = tela.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", {"codprod", "Picking", "Pulmao", "Antes", "Diferenca"}.Select(Function(c) r.Cells(c).Value)))
                    Assert.Equal({"80 12 25 40 -3", "81 0 14 12 2"}, linhas)
