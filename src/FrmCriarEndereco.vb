@@ -55,7 +55,7 @@ Public Class FrmCriarEndereco
             If FrmAbastecimentoPedidos.DataGridView2.RowCount = 0 Then Exit Sub
             FrmAbastecimentoPedidos.DataGridView2.Rows.Remove(FrmAbastecimentoPedidos.DataGridView2.CurrentRow)
             FrmAbastecimentoPedidos.DataGridView2.Refresh()
-            Me.Dispose()
+            Me.Close()
             Exit Sub
         End If
     End Sub

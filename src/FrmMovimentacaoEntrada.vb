@@ -204,6 +204,10 @@ Public Class FrmMovimentacaoEntrada
         Next
         ' The relative name writes to the current working directory and replaces any earlier file.
         System.IO.File.WriteAllText(stFile, sb.ToString())
-        System.Diagnostics.Process.Start(stFile)
+        ' Opening the file needs a program registered for .csv; without one the file stays written.
+        Try
+            System.Diagnostics.Process.Start(stFile)
+        Catch ex As System.ComponentModel.Win32Exception
+        End Try
     End Sub
 End Class

@@ -490,6 +490,7 @@ Module Funcoes
                             'consumir o saldo do pulmao para o picking, perfeito deve zerar o pulmão
                             Abastecimento = Abastecimento + nQt
                             saida_endereco(idendereco_1, nQt, "SA", "N")
+                            AtualizaEndereco(nQt, deposito, True)
                             gravar_Ordem_Servico(idendereco_1, NovoidEndereco, nQt, varNumTrans)
                         End If
                     End If

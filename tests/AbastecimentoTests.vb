@@ -61,6 +61,14 @@ Public Class AbastecimentoTests
     End Sub
 
     <Fact>
+    Public Sub AReserveOfExactlyTheNeedIsEmptied()
+        Db.Exec("UPDATE fentania.endereco SET qt = 25 WHERE idendereco = 2")
+        Ui.Run(Sub() Clicar(Listar().btn_abastecer))
+        Assert.Equal("1:40:0:O 2:0:0:L 3:40:20:O", Db.Valor("SELECT group_concat(concat_ws(':', idendereco, codprod, qt, situacao) ORDER BY idendereco SEPARATOR ' ') FROM fentania.endereco WHERE codprod <> 42"))
+        Assert.Equal("2:SA:25", Db.Valor("SELECT group_concat(concat_ws(':', codendereco, codoper, qt)) FROM fentania.movend WHERE codoper = 'SA'"))
+    End Sub
+
+    <Fact>
     Public Sub APickingGoneSinceTheListIsLeftOut()
         Ui.Run(Sub()
                    Dim tela = Listar()
@@ -83,6 +91,7 @@ Public Class AbastecimentoTests
                    Dim tela = Listar()
                    Disparar(tela.DataGridView2, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
                    Assert.Equal(0, tela.DataGridView2.RowCount)
+                   Assert.True(tela.Enabled)
                    Clicar(tela.btn_listar)
                    Assert.Contains("41 TOMATE 5 0 5", Linhas(tela.DataGridView1))
                End Sub)

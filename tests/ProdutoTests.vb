@@ -103,11 +103,8 @@ Public Class ProdutoTests
                    tela.txt_codprod.Text = ""
                    Clicar(tela.btn_listar)
                    Assert.Equal(2, tela.DataGridView1.RowCount)
-                   Try
-                       tela.ExportarCSVToolStripMenuItem.PerformClick()
-                   Catch ex As ComponentModel.Win32Exception
-                       ' Opening the file needs a program for .csv files, which this machine lacks.
-                   End Try
+                   tela.ExportarCSVToolStripMenuItem.PerformClick()
+                   Assert.True(tela.Visible)
                End Sub)
         Dim linhas = File.ReadAllLines(csv)
         Assert.Equal(3, linhas.Length)
