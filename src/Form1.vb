@@ -220,7 +220,8 @@ Public Class Form1
         Try
             lbl_status.Text = "Limpando Tabela"
             lbl_status.Refresh()
-            sql = "delete from aux_jornal where codigo_oferta = " & txt_codigo_oferta.Text
+            sql = "delete from aux_jornal where codigo_oferta = ?"
+            parametros_oferta(cmd_insert, txt_codigo_oferta.Text)
             cmd_insert.ExecuteNonQuery()
             lbl_status.Text = "Limpando Tabela Fim"
             lbl_status.Refresh()
@@ -236,16 +237,17 @@ Public Class Form1
                         somente_item_oferta,
                         permiti_venda_outros_planos,
                         codigo_usuario)
-              VALUES   (" & txt_codigo_oferta.Text & ",
-                        '" & txt_descricao_oferta.Text & "',
-                        TO_DATE ('" & dt_inicio.Value & "', 'DD/MM/RRRR'),
-                        TO_DATE ('" & dt_fim.Value & "', 'DD/MM/RRRR'),
+              VALUES   (?,
+                        ?,
+                        TO_DATE (?, 'DD/MM/RRRR'),
+                        TO_DATE (?, 'DD/MM/RRRR'),
                         'N',
                         NULL,
                         'N',
                         'N',
                         'N',
-                        '" & parametros_outro_sistema(4) & "')"
+                        ?)"
+            parametros_oferta(cmd_insert, txt_codigo_oferta.Text, txt_descricao_oferta.Text, CStr(dt_inicio.Value), CStr(dt_fim.Value), parametros_outro_sistema(4))
             cmd_insert.ExecuteNonQuery()
             lbl_status.Text = "Fim Cabecalho"
             lbl_status.Refresh()
@@ -258,12 +260,13 @@ Public Class Form1
 
             For i = 0 To ds_gravar_bahia.Tables(0).Rows.Count - 1
                 sql = "INSERT INTO aux_jornal (codigo_oferta, item, codigo, valor, comissao, uf)
-                          VALUES   ('" & txt_codigo_oferta.Text & "',
-                                    '" & i & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto") & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO1") & "',
-                                    nvl('" & ds_gravar_bahia.Tables(0).Rows(i).Item("comissao") & "',0),
-                                    '" & 1 & "')"
+                          VALUES   (?,
+                                    ?,
+                                    ?,
+                                    ?,
+                                    nvl(?,0),
+                                    '1')"
+                parametros_oferta(cmd_insert, txt_codigo_oferta.Text, i, ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto"), ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO1"), ds_gravar_bahia.Tables(0).Rows(i).Item("comissao"))
                 cmd_insert.ExecuteNonQuery()
                 lbl_status.Text = "Gravando Regiao 1 - " & i
                 lbl_status.Refresh()
@@ -276,12 +279,13 @@ Public Class Form1
             ProgressBar1.Refresh()
             For i = 0 To ds_gravar_bahia.Tables(0).Rows.Count - 1
                 sql = "INSERT INTO aux_jornal (codigo_oferta, item, codigo, valor, comissao, uf)
-                          VALUES   ('" & txt_codigo_oferta.Text & "',
-                                    '" & i & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto") & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO2") & "',
-                                    nvl('" & ds_gravar_bahia.Tables(0).Rows(i).Item("comissao") & "',0),
-                                    '" & 2 & "')"
+                          VALUES   (?,
+                                    ?,
+                                    ?,
+                                    ?,
+                                    nvl(?,0),
+                                    '2')"
+                parametros_oferta(cmd_insert, txt_codigo_oferta.Text, i, ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto"), ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO2"), ds_gravar_bahia.Tables(0).Rows(i).Item("comissao"))
                 cmd_insert.ExecuteNonQuery()
                 lbl_status.Text = "Gravando Regiao 2 - " & i
                 lbl_status.Refresh()
@@ -294,12 +298,13 @@ Public Class Form1
             ProgressBar1.Refresh()
             For i = 0 To ds_gravar_bahia.Tables(0).Rows.Count - 1
                 sql = "INSERT INTO aux_jornal (codigo_oferta, item, codigo, valor, comissao, uf)
-                          VALUES   ('" & txt_codigo_oferta.Text & "',
-                                    '" & i & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto") & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO3") & "',
-                                    nvl('" & ds_gravar_bahia.Tables(0).Rows(i).Item("comissao") & "',0),
-                                    '" & 3 & "')"
+                          VALUES   (?,
+                                    ?,
+                                    ?,
+                                    ?,
+                                    nvl(?,0),
+                                    '3')"
+                parametros_oferta(cmd_insert, txt_codigo_oferta.Text, i, ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto"), ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO3"), ds_gravar_bahia.Tables(0).Rows(i).Item("comissao"))
                 cmd_insert.ExecuteNonQuery()
                 lbl_status.Text = "Gravando Regiao 3 - " & i
                 lbl_status.Refresh()
@@ -312,12 +317,13 @@ Public Class Form1
             ProgressBar1.Refresh()
             For i = 0 To ds_gravar_bahia.Tables(0).Rows.Count - 1
                 sql = "INSERT INTO aux_jornal (codigo_oferta, item, codigo, valor, comissao, uf)
-                          VALUES   ('" & txt_codigo_oferta.Text & "',
-                                    '" & i & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto") & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO4") & "',
-                                    nvl('" & ds_gravar_bahia.Tables(0).Rows(i).Item("comissao") & "',0),
-                                    '" & 4 & "')"
+                          VALUES   (?,
+                                    ?,
+                                    ?,
+                                    ?,
+                                    nvl(?,0),
+                                    '4')"
+                parametros_oferta(cmd_insert, txt_codigo_oferta.Text, i, ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto"), ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO4"), ds_gravar_bahia.Tables(0).Rows(i).Item("comissao"))
                 cmd_insert.ExecuteNonQuery()
                 lbl_status.Text = "Gravando Regiao 4 - " & i
                 lbl_status.Refresh()
@@ -331,12 +337,13 @@ Public Class Form1
             ProgressBar1.Refresh()
             For i = 0 To ds_gravar_bahia.Tables(0).Rows.Count - 1
                 sql = "INSERT INTO aux_jornal (codigo_oferta, item, codigo, valor, comissao, uf)
-                          VALUES   ('" & txt_codigo_oferta.Text & "',
-                                    '" & i & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto") & "',
-                                    '" & ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO5") & "',
-                                    nvl('" & ds_gravar_bahia.Tables(0).Rows(i).Item("comissao") & "',0),
-                                    '" & 5 & "')"
+                          VALUES   (?,
+                                    ?,
+                                    ?,
+                                    ?,
+                                    nvl(?,0),
+                                    '5')"
+                parametros_oferta(cmd_insert, txt_codigo_oferta.Text, i, ds_gravar_bahia.Tables(0).Rows(i).Item("Codigo_produto"), ds_gravar_bahia.Tables(0).Rows(i).Item("REGIAO5"), ds_gravar_bahia.Tables(0).Rows(i).Item("comissao"))
 
                 cmd_insert.ExecuteNonQuery()
                 lbl_status.Text = "Gravando Regiao 5 - " & i
@@ -346,6 +353,7 @@ Public Class Form1
             lbl_status.Text = "Organizando"
             lbl_status.Refresh()
             sql = "update aux_jornal set item = rownum"
+            parametros_oferta(cmd_insert)
             cmd_insert.ExecuteNonQuery()
             lbl_status.Text = "Gravando Importando Itens Oferta"
             lbl_status.Refresh()
@@ -368,7 +376,7 @@ Public Class Form1
                                            AND pr.codigo_regiao = reg.codigo
                                            AND pr.codigo_filial = 1
                                            and em.valor > 0
-                                           and em.codigo_oferta = '" & txt_codigo_oferta.Text & "'
+                                           and em.codigo_oferta = ?
                                 ORDER BY   codigo, codigo_regiao)
                             LOOP
                                 INSERT INTO don_oferta_produtos (codigo_oferta,
@@ -397,6 +405,7 @@ Public Class Form1
                                             dados.item);
                             END LOOP;
                         END;"
+            parametros_oferta(cmd_insert, txt_codigo_oferta.Text)
             cmd_insert.ExecuteNonQuery()
 
 
@@ -446,6 +455,16 @@ Public Class Form1
 
 
 
+    End Sub
+
+    ''' <summary>
+    ''' The values of the next offer statement, in the order of its ? marks (OLE DB parameters are positional).
+    ''' </summary>
+    Private Sub parametros_oferta(comando As OleDbCommand, ParamArray valores() As Object)
+        comando.Parameters.Clear()
+        For Each valor In valores
+            comando.Parameters.AddWithValue("?", valor)
+        Next
     End Sub
 
     Private Sub adiciona_parametros_endereco(comando As MySqlCommand, deposito As Object, rua As Object, predio As Object, nivel As Object, apto As Object)

@@ -526,9 +526,9 @@ Public Class FrmEntradaWMS
 
             ' Splits the entry between topping up the picking slot and filling the storage slot.
             ' Example: capacity 100, picking holds 60, entry 150 gives produto_faltante 40 and
-            ' produto_endereco 110. The text boxes are converted to numbers here, and non-numeric
-            ' text throws.
-            produto_faltante = txtcapacidade.Text - txtqt.Text
+            ' produto_endereco 110; an entry of 25 all goes to the picking. The text boxes are
+            ' converted to numbers here, and non-numeric text throws.
+            produto_faltante = Math.Min(txtcapacidade.Text - txtqt.Text, CDbl(txtqtentrada.Text))
             produto_endereco = txtqtentrada.Text - produto_faltante
 
             ' Matches only a picking row at nivel '0' that holds this product. If the picking slot
@@ -551,7 +551,7 @@ Public Class FrmEntradaWMS
                 conexaoMySql = New MySql.Data.MySqlClient.MySqlConnection(stringConexao)
                 comandoMySQl = New MySql.Data.MySqlClient.MySqlCommand(sqlGravarEntrada2, conexaoMySql)
                 ' An Integer plus text adds numerically. This writes faltante plus the current qt,
-                ' which equals the picking capacity (40 + 60 = 100 in the example above).
+                ' the picking capacity when the entry covers it (40 + 60 = 100 in the example above).
                 comandoMySQl.Parameters.AddWithValue("@qt", produto_faltante + txtqt.Text)
                 comandoMySQl.Parameters.AddWithValue("@validade", data_mover & " 00:00:00")
                 ' The picking address comes from the values read by consulta_picking. CDbl then
@@ -604,13 +604,14 @@ Public Class FrmEntradaWMS
 
                 Catch ex As Exception
                     MsgBox("Algo deu errado ao alcar o produto" & ex.ToString)
+                    Exit Sub
 
                 End Try
 
             End If
-            ' The picking top-up is logged to MOVIMENTACAOENDERECO against the picking slot, while
-            ' movend gets the storage slot. Every movement row written by this form uses code 'EP'
-            ' and depósito 1.
+            ' The picking top-up is logged to MOVIMENTACAOENDERECO and movend against the picking
+            ' slot; the storage part gets its own movend row below. Every movement row written by
+            ' this form uses code 'EP' and depósito 1.
             If produto_faltante > 0 Then
                 Try
                     varsql = "insert into MOVIMENTACAOENDERECO (DATA, HORA, MINUTO, QT, CODOPER, RUA, PREDIO, NIVEL, APTO, NOMEUSUARIO, CODPROD, DEPOSITO)
@@ -658,11 +659,11 @@ Public Class FrmEntradaWMS
 
                     conexaoMySql = New MySql.Data.MySqlClient.MySqlConnection(stringConexao)
                     comandoMySQl = New MySql.Data.MySqlClient.MySqlCommand(varsql, conexaoMySql)
-                    comandoMySQl.Parameters.AddWithValue("@qt", txtqtentrada.Text)
-                    comandoMySQl.Parameters.AddWithValue("@rua", Convert.ToString(rua_mover))
-                    comandoMySQl.Parameters.AddWithValue("@predio", Convert.ToString(predio_mover))
-                    comandoMySQl.Parameters.AddWithValue("@nivel", Convert.ToString(nivel_mover))
-                    comandoMySQl.Parameters.AddWithValue("@apto", Convert.ToString(apto_mover))
+                    comandoMySQl.Parameters.AddWithValue("@qt", CStr(produto_faltante))
+                    comandoMySQl.Parameters.AddWithValue("@rua", Convert.ToString(rua))
+                    comandoMySQl.Parameters.AddWithValue("@predio", Convert.ToString(predio))
+                    comandoMySQl.Parameters.AddWithValue("@nivel", txtnivel.Text)
+                    comandoMySQl.Parameters.AddWithValue("@apto", Convert.ToString(apto))
                     comandoMySQl.Parameters.AddWithValue("@usuario", Convert.ToString(usuario))
                     comandoMySQl.Parameters.AddWithValue("@codprod", txt_codprod.Text)
                     conexaoMySql.Close()
@@ -768,6 +769,7 @@ Public Class FrmEntradaWMS
 
                 Catch ex As Exception
                     MsgBox("Algo deu errado ao alcar o produto" & ex.ToString)
+                    Exit Sub
 
                 End Try
 

@@ -5,6 +5,10 @@ Imports MySql.Data.MySqlClient
 ''' inventario and then empties it.
 ''' </summary>
 Public Class FrmFecharInventario
+    ''' <summary>
+    ''' Set by any step of the close that fails, so the count is kept and no success is reported.
+    ''' </summary>
+    Dim falhaFechamento As Boolean
 
     Private Sub FrmFecharInventario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -233,6 +237,7 @@ Public Class FrmFecharInventario
                                   FROM inventario inv where inv.status = 'O')relinventario"
 
         Dim codprod, Picking, Pulmao, diferenca As Object
+        falhaFechamento = False
 
         Dim conexao As New MySqlConnection(stringConexao)
         Dim comando As New MySqlCommand(sql, conexao)
@@ -272,8 +277,13 @@ Public Class FrmFecharInventario
         atualiza_enderecos()
 
         ' gerar_historico copies every inventario row, and limpar_tabela then deletes them all.
-        ' Swapping the two calls would archive an empty table.
+        ' Swapping the two calls would archive an empty table. After a failed step the count
+        ' stays, so nothing is deleted that was not posted and archived.
         gerar_historico()
+        If falhaFechamento Then
+            MsgBox("Erro ao fechar o Inventario, a contagem foi mantida", vbCritical, "Atenção")
+            Exit Sub
+        End If
         limpar_tabela()
         MsgBox("Inventario Atualizado com Sucesso")
         Me.Close()
@@ -347,11 +357,13 @@ Public Class FrmFecharInventario
                     conexaoMySql1.Open()
                     reader = comandoEndereco.ExecuteReader()
                 Catch ex As Exception
+                    falhaFechamento = True
                     MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 8", vbOKOnly)
                 End Try
 
             End While
         Catch ex As Exception
+            falhaFechamento = True
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
             leitorDataReader.Close()
@@ -362,8 +374,8 @@ Public Class FrmFecharInventario
 
     ''' <summary>
     ''' Copies every inventario row, whatever its status, into historico_inventario.
-    ''' codfuncfechamento is fixed to 0 and dh_registro takes the server clock. An error here shows
-    ''' no message, and the close goes on to limpar_tabela.
+    ''' codfuncfechamento is fixed to 0 and dh_registro takes the server clock. An error here is
+    ''' shown and stops the close before limpar_tabela.
     ''' </summary>
     Sub gerar_historico()
 
@@ -418,6 +430,8 @@ Public Class FrmFecharInventario
             Dim leitorDataReader10 As MySqlDataReader = comandoMySQl.ExecuteReader
 
         Catch ex As Exception
+            MsgBox("erro ao criar historico", vbOKOnly)
+            falhaFechamento = True
         End Try
 
     End Sub
@@ -588,6 +602,7 @@ Public Class FrmFecharInventario
                             reader = comandoMov.ExecuteReader()
 
                         Catch ex As Exception
+                            falhaFechamento = True
                             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 2", vbOKOnly)
                         End Try
 
@@ -634,6 +649,7 @@ Public Class FrmFecharInventario
                             reader = comandoMov.ExecuteReader()
 
                         Catch ex As Exception
+                            falhaFechamento = True
                             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 3", vbOKOnly)
                         End Try
 
@@ -680,6 +696,7 @@ Public Class FrmFecharInventario
                             reader = comandoMov.ExecuteReader()
 
                         Catch ex As Exception
+                            falhaFechamento = True
                             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 4", vbOKOnly)
                         End Try
 
@@ -691,6 +708,7 @@ Public Class FrmFecharInventario
 
             End While
         Catch ex As Exception
+            falhaFechamento = True
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
             leitorDataReader.Close()
@@ -803,6 +821,7 @@ Public Class FrmFecharInventario
                             reader = comandoMov.ExecuteReader()
 
                         Catch ex As Exception
+                            falhaFechamento = True
                             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 5", vbOKOnly)
                         End Try
 
@@ -849,6 +868,7 @@ Public Class FrmFecharInventario
                             reader = comandoMov.ExecuteReader()
 
                         Catch ex As Exception
+                            falhaFechamento = True
                             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 6", vbOKOnly)
                         End Try
 
@@ -895,6 +915,7 @@ Public Class FrmFecharInventario
                             reader = comandoMov.ExecuteReader()
 
                         Catch ex As Exception
+                            falhaFechamento = True
                             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 7", vbOKOnly)
                         End Try
 
@@ -904,6 +925,7 @@ Public Class FrmFecharInventario
 
             End While
         Catch ex As Exception
+            falhaFechamento = True
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
             leitorDataReader.Close()

@@ -254,6 +254,13 @@ Partial Public Class FrmSaidaSelecao
                         conexaoMySql.Close()
                     End Try
 
+                    ' Without a returns address (no row, a NULL id, or a failed lookup) nothing
+                    ' is moved.
+                    If proxEndereco = "N" Then
+                        MsgBox("Problemas ao localizar o endereço de devolução para este item", MsgBoxStyle.Critical, "Erro")
+                        Exit Sub
+                    End If
+
                     ' The sequence is an exit "SES" from the source and an entry "EES" into the
                     ' returns address, followed by the lot exit, the label, the linear update and
                     ' the service order.
@@ -270,11 +277,8 @@ Partial Public Class FrmSaidaSelecao
                     'tipo operação 4 é saida de VENDA DEVOLVIDA
                 ElseIf CDbl(txt_tipo_operacao.Text) = 4 Then
 
-                    ' Unlike type 3, this branch records the source exit ("SD") before it looks up
-                    ' the destination. The entry ("ED") is written only after the lookup.
-                    numtransacao = retorna_transacao()
-                    saida_endereco(txt_idendereco_saida.Text, txt_qtsaida.Text, "SD", "S")
-
+                    ' As in type 3, the destination is looked up first; the source exit ("SD")
+                    ' and the entry ("ED") are written only when it is found.
                     Dim s2 As String
                     Dim novoQT
                     Dim proxEndereco As String = "N"
@@ -317,6 +321,13 @@ Partial Public Class FrmSaidaSelecao
                         conexaoMySql.Close()
                     End Try
 
+                    If proxEndereco = "N" Then
+                        MsgBox("Problemas ao localizar o endereço de devolução para este item", MsgBoxStyle.Critical, "Erro")
+                        Exit Sub
+                    End If
+
+                    numtransacao = retorna_transacao()
+                    saida_endereco(txt_idendereco_saida.Text, txt_qtsaida.Text, "SD", "S")
                     entrada_endereco(NovoidEndereco, txt_qtsaida.Text, "ED")
                     saida_lote()
                     imprimir_volume(NovoidEndereco, 4)
@@ -496,9 +507,9 @@ Partial Public Class FrmSaidaSelecao
                                         'Fluxo Normal
                                         contQT += CDbl(CAPACIDADEPICKING)
                                         AtualizaEndereco(nQt - CAPACIDADEPICKING, novoDeposito, False)
-                                        saida_endereco(idEnderecoOrigem, txt_qtsaida.Text, "SA", "N")
                                         'pego a qtsaida e e pego a qt do contqt +menor que a capacidade do picking (1)
                                         Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
+                                        saida_endereco(idEnderecoOrigem, CAPACIDADEPICKING + novoQTSaidaRestante, "SA", "N")
                                         'Atualizo o endereço de picking em qt do endereço - Qt menor que a capacidade do picking (novoQTSaidaRestante) 
                                         AtualizaEndereco(nQt - novoQTSaidaRestante, novoDeposito, False)
                                         gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
@@ -509,10 +520,11 @@ Partial Public Class FrmSaidaSelecao
                                         ' together with what was already taken, so only the rest
                                         ' of the request is moved. For example, with capacity 20,
                                         ' contQT 10, a row of 15 and a request of 18: 25 > 20, so
-                                        ' 8 is moved and contQT becomes 18.
+                                        ' 8 is moved and contQT becomes 18. A row holding less than the
+                                        ' rest gives what it holds.
                                         If CDbl(contQT + nQt) > CDbl(CAPACIDADEPICKING) Then
-                                            Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
-                                            AtualizaEndereco(nQt - novoQTSaidaRestante, novoDeposito, False)
+                                            Dim novoQTSaidaRestante As Double = Math.Min(CDbl(QTSaidaRestante) - contQT, CDbl(nQt))
+                                            AtualizaEndereco(novoQTSaidaRestante, novoDeposito, False)
                                             saida_endereco(idEnderecoOrigem, novoQTSaidaRestante, "SA", "N")
                                             gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                             imprimir_volume(NovoidEndereco, 5)
@@ -520,7 +532,18 @@ Partial Public Class FrmSaidaSelecao
                                         Else
                                             ' The whole row still fits within capacity, so all of
                                             ' nQt is moved. For example, with capacity 20, contQT
-                                            ' 5 and a row of 10, contQT becomes 15.
+                                            ' 5 and a row of 10, contQT becomes 15. When the rest
+                                            ' of the request is below the row, as in type 6, just
+                                            ' that amount is moved and the loop ends.
+                                            Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
+                                            If novoQTSaidaRestante < CDbl(nQt) Then
+                                                contQT = CDbl(QTSaidaRestante)
+                                                AtualizaEndereco(novoQTSaidaRestante, novoDeposito, False)
+                                                saida_endereco(idEnderecoOrigem, novoQTSaidaRestante, "SA", "N")
+                                                gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
+                                                imprimir_volume(NovoidEndereco, 5)
+                                                Exit While
+                                            End If
                                             contQT = CDbl(contQT) + nQt
                                             'como ja possuo a capacidade do picking 
                                             saida_endereco(idEnderecoOrigem, nQt, "SA", "N")
@@ -665,22 +688,22 @@ Partial Public Class FrmSaidaSelecao
                                         ' with exit code "SP".
                                         contQT += CDbl(CAPACIDADEPICKING)
                                         AtualizaEndereco(nQt - CAPACIDADEPICKING, novoDeposito, False)
-                                        saida_endereco(idEnderecoOrigem, txt_qtsaida.Text, "SP", "N")
                                         Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
+                                        saida_endereco(idEnderecoOrigem, CAPACIDADEPICKING + novoQTSaidaRestante, "SP", "N")
                                         AtualizaEndereco(nQt - novoQTSaidaRestante, novoDeposito, False)
                                         gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                         imprimir_volume(NovoidEndereco, 6)
                                         contQT += novoQTSaidaRestante
                                     Else
                                         If CDbl(contQT + nQt) > CDbl(CAPACIDADEPICKING) Then
-                                            Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
-                                            AtualizaEndereco(nQt - novoQTSaidaRestante, novoDeposito, False)
+                                            Dim novoQTSaidaRestante As Double = Math.Min(CDbl(QTSaidaRestante) - contQT, CDbl(nQt))
+                                            AtualizaEndereco(novoQTSaidaRestante, novoDeposito, False)
                                             saida_endereco(idEnderecoOrigem, novoQTSaidaRestante, "SP", "N")
                                             gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                             imprimir_volume(NovoidEndereco, 6)
                                             contQT += novoQTSaidaRestante
                                         Else
-                                            ' This case applies only to type 6. When the rest of
+                                            ' As in type 5, when the rest of
                                             ' the request is below the row quantity, just that
                                             ' amount is moved, contQT is set to the request, and
                                             ' the loop ends at once. For example, with a request

@@ -118,9 +118,9 @@ Partial Public Class FrmSaidaSelecao
                                                            )
                         VALUES (
                                   @numtrans,
-                                  SYSDATETIME(),
-                                  CONVERT(float,DATEPART(hour, sysdatetime())) ,
-                                  CONVERT(float,DATEPART(minute, sysdatetime())) ,
+                                  SYSDATE(),
+                                  extract(hour from SYSDATE()),
+                                  extract(minute from SYSDATE()),
                                   @codoper,
                                   @codprod,
                                     @qt,

@@ -436,13 +436,13 @@ Module Funcoes
                         Continue While
                     Else
 
-                        ' This compares against the full need, not against what is still missing.
-                        ' nQt is text and is converted for the comparison.
-                        If CAPACIDADEPICKING <> nQt Then 'somente se a Necessidade for diferente ao saldo do pulmão lido, serao feitas estas operacoes, pois se forem iguais nao necessita fazer alteracao na capacidade de abastecimento do picking
+                        ' This compares against what is still missing. nQt is text and is
+                        ' converted for the comparison.
+                        If necessidade - Abastecimento <> nQt Then 'somente se a Necessidade for diferente ao saldo do pulmão lido, serao feitas estas operacoes, pois se forem iguais nao necessita fazer alteracao na capacidade de abastecimento do picking
 
-                            If CAPACIDADEPICKING < CDbl(nQt) Then 'Se a capacidade for menor que a quantidade do endereço, será retirado de apenas uma endereço e em apenas um ciclo a quantidade do picking
+                            If necessidade - Abastecimento < CDbl(nQt) Then 'Se a capacidade for menor que a quantidade do endereço, será retirado de apenas uma endereço e em apenas um ciclo a quantidade do picking
 
-                                AtualizaEndereco(nQt - CAPACIDADEPICKING, deposito, False)
+                                AtualizaEndereco(nQt - (necessidade - Abastecimento), deposito, False)
                                 ' Passing "N" makes saida_endereco only record the movement. The
                                 ' reserve's stock change is done by AtualizaEndereco.
                                 saida_endereco(idendereco_1, necessidade - Abastecimento, "SA", "N")
@@ -852,7 +852,7 @@ Module Funcoes
                                                            )
                         VALUES (
                                   @numtrans,
-                                  SYSDATETIME(),
+                                  SYSDATE(),
                                   extract(hour from SYSDATE()),
                                   extract(minute from SYSDATE()),
                                   @codoper,

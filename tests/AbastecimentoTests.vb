@@ -51,11 +51,14 @@ Public Class AbastecimentoTests
         Assert.Equal("40:30:1:2026-03-10 42:2:4:2026-03-10", Db.Valor("SELECT group_concat(concat_ws(':', codprod, quantidade, idendereco, data_lista) ORDER BY codprod SEPARATOR ' ') FROM fentania.abastecimento_item WHERE numtransacao = @p0", numtrans))
     End Sub
 
-    <Fact>
-    Public Sub AReserveLargerThanWhatIsStillMissingGivesJustThat()
-        Db.Exec("UPDATE fentania.endereco SET qt = 40 WHERE idendereco = 3")
+    ''' <summary>The second reserve is weighed against the 15 still missing, also when it holds exactly the whole need (25).</summary>
+    <Theory>
+    <InlineData(40)>
+    <InlineData(25)>
+    Public Sub AReserveLargerThanWhatIsStillMissingGivesJustThat(reserva As Integer)
+        Db.Exec("UPDATE fentania.endereco SET qt = @p0 WHERE idendereco = 3", reserva)
         Ui.Run(Sub() Clicar(Listar().btn_abastecer))
-        Assert.Equal("2:0:0:L 3:40:25:O", Db.Valor("SELECT group_concat(concat_ws(':', idendereco, codprod, qt, situacao) ORDER BY idendereco SEPARATOR ' ') FROM fentania.endereco WHERE tipoender = 'AE'"))
+        Assert.Equal("2:0:0:L 3:40:" & (reserva - 15) & ":O", Db.Valor("SELECT group_concat(concat_ws(':', idendereco, codprod, qt, situacao) ORDER BY idendereco SEPARATOR ' ') FROM fentania.endereco WHERE tipoender = 'AE'"))
         Assert.Equal("2:SA:10 3:SA:15", Db.Valor("SELECT group_concat(concat_ws(':', codendereco, codoper, qt) ORDER BY codendereco SEPARATOR ' ') FROM fentania.movend WHERE codoper = 'SA'"))
         Assert.Equal("2:10 3:15", Db.Valor("SELECT group_concat(concat(idendereco, ':', qt + 0) ORDER BY idendereco SEPARATOR ' ') FROM fentania.ordemservico"))
     End Sub

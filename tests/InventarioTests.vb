@@ -97,7 +97,12 @@ Public Class InventarioTests
                    Db.Exec("UPDATE fentania.inventario SET status = 'O' WHERE status = 'A'")
                    Clicar(tela.btn_carregar)
                    Assert.True(tela.btn_fechar.Enabled)
+                   ' A count that cannot be written to its address stops the close: the count is kept.
+                   Db.Exec("UPDATE fentania.inventario SET qt = NULL WHERE predio = 4 AND contador = 1")
+                   Clicar(tela.btn_fechar)
                End Sub)
+        Assert.Equal("Erro ao fechar o Inventario, a contagem foi mantida", Mensagens.Last())
+        Assert.Equal(6L, Db.Valor("SELECT count(*) FROM fentania.inventario"))
     End Sub
 
     <Fact>

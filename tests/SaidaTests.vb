@@ -80,10 +80,21 @@ Public Class SaidaTests
         UmaTransacao()
     End Sub
 
+    ''' <summary>With no free return address (D) nothing leaves the source.</summary>
+    Private Sub SemEnderecoDeDevolucao(tipo As String, codigo As String)
+        Db.Exec("UPDATE fentania.endereco SET situacao = 'O' WHERE idendereco = 104")
+        Transferir(tipo, "", codigo, "")
+        Assert.Equal("Problemas ao localizar o endereço de devolução para este item", Mensagens.Last())
+        Assert.Equal("101:20 102:5 103:0 104:0 105:6 106:9 107:4", Quantidades())
+        Assert.Equal("", Movimentos())
+        Db.Exec("UPDATE fentania.endereco SET situacao = 'L' WHERE idendereco = 104")
+    End Sub
+
     <Fact>
     Public Sub EstornoReturnsALabelOnce()
         Db.Exec("INSERT INTO ellenia.nl_coletaceasa (id, qtdrecebida, endereco, es1_cod) VALUES (5001, 10, '01.0401.0001.01.0001', 70)")
         Dim etiqueta = "10000070" & "00005001" & "0101"
+        SemEnderecoDeDevolucao("3", etiqueta)
         Transferir("3", "", etiqueta, "")
         Assert.Equal("101:10 102:5 103:0 104:10 105:6 106:9 107:4", Quantidades())
         Assert.Equal("101:70:SES:10 104:70:EES:10", Movimentos())
@@ -101,6 +112,7 @@ Public Class SaidaTests
     Public Sub DevolucaoReturnsAPrePurchase()
         Db.Exec("INSERT INTO ellenia.nl_coletaceasa (id, qtdrecebida, endereco, es1_cod, precompra) VALUES (5002, 6, '01.0401.0001.01.0001', 70, 880)")
         Db.Exec("INSERT INTO ellenia.nl_cppedcompra (codprecomprai, id_produto, id_empresa, devolucaowms) VALUES (880, 70, 1, 'N')")
+        SemEnderecoDeDevolucao("4", "880")
         Transferir("4", "", "880", "")
         Assert.Equal("101:14 102:5 103:0 104:6 105:6 106:9 107:4", Quantidades())
         Assert.Equal("101:70:SD:6 104:70:ED:6", Movimentos())
@@ -110,13 +122,18 @@ Public Class SaidaTests
     End Sub
 
     <Fact>
-    Public Sub PulmaoParaPickingDrainsTheReservesIntoThePicking()
+    Public Sub PulmaoParaPickingDrainsTheReservesOrTakesWhatIsMissingFromTheNext()
         Transferir("5", "1", "70", "15")
         Assert.Equal("101:20 102:20 103:0 104:0 105:0 106:0 107:4", Quantidades())
         Assert.Equal("105:70:SA:6 106:70:SA:9 102:70:EP:15", Movimentos())
         Assert.Equal("Executado com Sucesso", Mensagens.Last())
         Assert.Equal("105>102 106>102", Db.Valor("SELECT group_concat(concat(idendereco, '>', idenderecod) ORDER BY id SEPARATOR ' ') FROM fentania.ordemservico"))
         UmaTransacao()
+        Db.Exec("UPDATE fentania.endereco SET codprod = 70, qt = IF(idendereco = 105, 6, 9), situacao = 'O' WHERE idendereco IN (105, 106)")
+        Db.Esvaziar("fentania.movend")
+        Transferir("5", "1", "70", "10")
+        Assert.Equal("101:20 102:30 103:0 104:0 105:0 106:5 107:4", Quantidades())
+        Assert.Equal("105:70:SA:6 106:70:SA:4 102:70:EP:10", Movimentos())
     End Sub
 
     <Fact>
