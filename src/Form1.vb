@@ -582,12 +582,12 @@ Public Class Form1
                         conexaoMySql.Open()
                         leitorDataReader = comandoMySQl.ExecuteReader()
                     Catch ex As Exception
-
+                        MessageBox.Show("Erro  :" & ex.Message)
                     End Try
 
                 End If
             Catch ex As Exception
-
+                MessageBox.Show("Erro  :" & ex.Message)
             Finally
                 leitorDataReader.Close()
                 conexaoMySql.Close()

@@ -15,6 +15,8 @@ Public Class FrmAberturaEndereco
 
     Dim Total As Decimal
     Dim contador As Decimal
+    ' Set when an insert of GravaDados fails, so no success is reported.
+    Dim falhaGravacao As Boolean
     Dim tabela_endereco = "endereco2" 'tabela sem acento no fim
 
 
@@ -245,6 +247,7 @@ Public Class FrmAberturaEndereco
 
         Total = 0
         contador = 0
+        falhaGravacao = False
 
         ' Total counts every predio in the range, even when only the even or odd side is chosen.
         ' For example, rua 1..2, predio 1..4, nivel 0..1 and apto 1..3 give 2 * 4 * 2 * 3 = 48.
@@ -278,7 +281,11 @@ Public Class FrmAberturaEndereco
 
             Next
         Next
-        MsgBox("Endereço(s) Gerado(s) com Sucesso")
+        If falhaGravacao Then
+            MsgBox("ERRO AO GRAVAR ENDERECO")
+        Else
+            MsgBox("Endereço(s) Gerado(s) com Sucesso")
+        End If
     End Sub
 
 
@@ -401,7 +408,7 @@ Public Class FrmAberturaEndereco
             ProgressBar1.Refresh()
 
         Catch ex As Exception
-
+            falhaGravacao = True
         End Try
         leitorDataReader.Close()
         conexaoMySql.Close()

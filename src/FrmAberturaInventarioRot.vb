@@ -69,7 +69,7 @@ Public Class FrmAberturaInventarioRot
 
             While leitorDataReader.Read()
                 ' Each item has the form "AREA - DESCRICAO", and Btn_add_area_Click reads the area
-                ' code back from the first character. If the query fails, the exception is dropped
+                ' code back from the text before " - ". If the query fails, the exception is dropped
                 ' and the combo keeps only the placeholder.
                 cb_localizacao.Items.Add(leitorDataReader("AREA") & " - " & leitorDataReader("DESCRICAO"))
             End While
@@ -98,10 +98,13 @@ Public Class FrmAberturaInventarioRot
 
         Dim row As DataRow = dset_area.Tables(0).NewRow
         Dim Var_cd_area As String
-        ' Only the first character of the combo text is kept, so area codes are taken as one
-        ' character: "3 - Picking" gives "3". If nothing was picked, the placeholder text gives
-        ' "[". Empty text makes Substring throw here, before the Try.
-        Var_cd_area = cb_localizacao.Text.Substring(0, 1)
+        ' The area code is the text before " - ": "3 - Picking" gives "3". Nothing is added
+        ' until an area is picked.
+        If cb_localizacao.SelectedIndex < 0 Then
+            MsgBox("Favor Selecionar uma Area")
+            Exit Sub
+        End If
+        Var_cd_area = cb_localizacao.Text.Substring(0, cb_localizacao.Text.IndexOf(" - "))
         row.ItemArray = New Object() {Var_cd_area}
         Try
             ' The table's primary key on "area" rejects a value already in the list; the
@@ -155,12 +158,12 @@ Public Class FrmAberturaInventarioRot
 
                 conexaoMySql.Close()
                 conexaoMySql.Open()
-                ' An exception from the delete is caught and dropped, and the inserts below still
-                ' run. Every step in this method behaves the same way, so the closing message is
-                ' shown even when a step failed.
+                ' An exception from the delete, or from any later step, is shown and ends the
+                ' run before the closing message; the list stays for another try.
                 leitorDataReader = comandoMySQl.ExecuteReader()
             Catch ex As Exception
-
+                MsgBox(" erro: " & ex.Message())
+                Exit Sub
             End Try
 
             'Apaga inventario anterior
@@ -229,7 +232,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 'Executa instrução SQL inserindo os dados na contagem 1 (Abertura do inventário)
@@ -284,7 +288,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 '/////////4 ZERA O CONTADOR 1 COM OS QUE IGUALARAM A QTDE COM O CONTADOR 2/////////////
@@ -303,7 +308,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 ' This matches rows by the key column alone. Because the table was emptied before
@@ -319,7 +325,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
             Next
@@ -350,7 +357,8 @@ Public Class FrmAberturaInventarioRot
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader()
             Catch ex As Exception
-
+                MsgBox(" erro: " & ex.Message())
+                Exit Sub
             End Try
 
             'Apaga inventario anterior
@@ -411,7 +419,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 'Executa instrução SQL inserindo os dados na contagem 1 (Abertura do inventário)
@@ -463,7 +472,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 '/////////4 ZERA O CONTADOR 1 COM OS QUE IGUALARAM A QTDE COM O CONTADOR 2/////////////
@@ -478,7 +488,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 SQLToExecuteUpdateEqual = "update emidia.inventario set status = 'D' where contador = 2 and codprod = @valor"
@@ -491,7 +502,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
             Next
 
@@ -520,7 +532,8 @@ Public Class FrmAberturaInventarioRot
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader()
             Catch ex As Exception
-
+                MsgBox(" erro: " & ex.Message())
+                Exit Sub
             End Try
 
             'Apaga inventario anterior
@@ -581,7 +594,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 'Executa instrução SQL inserindo os dados na contagem 1 (Abertura do inventário)
@@ -633,7 +647,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 '/////////4 ZERA O CONTADOR 1 COM OS QUE IGUALARAM A QTDE COM O CONTADOR 2/////////////
@@ -648,7 +663,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
 
                 SQLToExecuteUpdateEqual = "update emidia.inventario set status = 'D' where contador = 2 and rua = @valor"
@@ -661,7 +677,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
                 Catch ex As Exception
-
+                    MsgBox(" erro: " & ex.Message())
+                    Exit Sub
                 End Try
             Next
             dset_area.Clear()

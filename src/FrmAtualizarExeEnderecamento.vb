@@ -5,8 +5,9 @@ Public Class FrmAtualizarExeEnderecamento
         Dim srcPath As Object = Application.StartupPath + "\ellenia2.exe"
         Dim targetDir As Object = Application.StartupPath + "\ellenia.exe"
 
-        ' The copy must finish before Shell so the started process runs the copied files.
-        copiarDiretorio(srcPath, targetDir, True)
+        ' The copy must finish before Shell so the started process runs the copied file. Both
+        ' paths name files, so they are copied as a file, not as folders.
+        File.Copy(srcPath, targetDir, True)
         Dim sFile As Object = Application.StartupPath + "\ellenia.exe"
 
         Shell(sFile, AppWinStyle.MinimizedFocus)

@@ -125,7 +125,7 @@ Public Class FrmCriarEndereco
         ' is calculated.
         numlinhas = 0
         ' selecionar endereco dentro do mesmo grupo de codprod
-        lsComando = "SELECT * FROM endereco WHERE AREA = @area AND deposito = @empresa AND codarmazenagem = @tipo AND codprod <= @codprod limit 1"
+        lsComando = "SELECT * FROM endereco WHERE AREA = @area AND deposito = @empresa AND codarmazenagem = @tipo AND codprod <= @codprod ORDER BY codprod DESC, idendereco limit 1"
         Dim rua As Object = Nothing
         Dim predio As Object = Nothing
         Dim apto As Object = Nothing

@@ -127,7 +127,8 @@ Public Class FrmEnderecamento
         Catch ex As Exception
         End Try
 
-        If Not sVersao = My.Application.Info.Version.ToString() Then
+        ' No answer from the version server is no news of an update.
+        If sVersao <> "" AndAlso Not sVersao = My.Application.Info.Version.ToString() Then
             Dim Cliente = New WebClient()
             Try
 
@@ -181,7 +182,7 @@ Public Class FrmEnderecamento
         Catch ex As Exception
         End Try
 
-        Select Case args(1)
+        Select Case If(args.Length > 1, args(1), "")
             Case "A"
                 Debug.WriteLine("Alinhamento Impressora TSC")
                 imprimir("~JC")
@@ -532,7 +533,7 @@ Public Class FrmEnderecamento
                 TextBox1.Text = 10006
                 TextBox1.Refresh()
 
-                myTrans.Rollback()
+                If myTrans IsNot Nothing Then myTrans.Rollback()
 
             Finally
 
@@ -778,7 +779,7 @@ Public Class FrmEnderecamento
                                     CODARMAZENAGEM,
                                     SITUACAO,
                                     BLOQUEIO, area)
-                                    SELECT @numempresa, '0', @numrua,1,0, MAX(apto)+1, 'AP',1,1, @armazenagem, 'L', 'N','P' FROM fentania.endereco WHERE rua = @numrua and area = 'P'", tabela_endereco)
+                                    SELECT @numempresa, '0', @numrua,1,0, MAX(apto)+1, 'AP',1,1, @armazenagem, 'L', 'N','P' FROM fentania.{0} WHERE rua = @numrua and area = 'P'", tabela_endereco)
 
 
                     conexaoMySql = New MySqlConnection(stringConexao)
@@ -1132,6 +1133,8 @@ Public Class FrmEnderecamento
             TextBox1.Text = 9
             TextBox1.Refresh()
             Gravar_log("Erro9", ex.ToString)
+            ' The pallet is already recorded without an address: no allocation or movement follows.
+            Return False
 
         End Try
         'Fim Alocar Endereço
@@ -1188,7 +1191,7 @@ Public Class FrmEnderecamento
             TextBox1.Refresh()
             Gravar_log("Erro10", ex.ToString & " " & criterio)
             alocar_sem_endereco(codprod, quantidade)
-            myTrans.Rollback()
+            If myTrans IsNot Nothing Then myTrans.Rollback()
             Me.Dispose()
 
         End Try
@@ -1236,7 +1239,7 @@ Public Class FrmEnderecamento
 
             Gravar_log("Erro11", ex.ToString)
             alocar_sem_endereco(codprod, quantidade)
-            myTrans.Rollback()
+            If myTrans IsNot Nothing Then myTrans.Rollback()
             Me.Close()
 
         End Try
@@ -1516,7 +1519,7 @@ Public Class FrmEnderecamento
             TextBox1.Refresh()
 
             Gravar_log("Erro12", ex.ToString)
-            myTrans.Rollback()
+            If myTrans IsNot Nothing Then myTrans.Rollback()
 
         End Try
 
@@ -1675,7 +1678,7 @@ Public Class FrmEnderecamento
         Dim iRes As Integer
         Dim i As Integer
 
-        If Len(strCod) <> 19 Or IsNumeric(strCod) = False Or strCod = "" Or strCod Is Nothing Then
+        If Len(strCod) <> 21 Or IsNumeric(strCod) = False Or strCod = "" Or strCod Is Nothing Then
             fs_Calc_DVPALLET = 0
             Exit Function
         End If
@@ -1684,12 +1687,12 @@ Public Class FrmEnderecamento
         Dim par As Integer = 0
         Dim impar As Integer = 0
 
-        For i = 2 To 18 Step 2
+        For i = 2 To 20 Step 2
             par = CInt(Mid(strCod, i, 1))
             iPeso = iPeso + par
         Next
 
-        For i = 1 To 19 Step 2
+        For i = 1 To 21 Step 2
             impar = CInt(Mid(strCod, i, 1))
             iPart = iPart + impar
         Next

@@ -159,6 +159,7 @@ Public Class FrmEntradaWMS
         encontrado = "N"
         capacidade = 0
         ponto = 0
+        contador = 0
 
         Do While leitorDataReader.Read
             deposito = leitorDataReader.Item("deposito").ToString
@@ -516,6 +517,7 @@ Public Class FrmEntradaWMS
                 Exit Sub
             Else
                 Call enderecar("A")
+                Exit Sub
             End If
 
         End If

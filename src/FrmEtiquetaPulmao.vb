@@ -444,10 +444,10 @@ Public Class FrmEtiquetaPulmao
         End Using
 
         Dim Impressora_camb
-        ' An empty printer box falls back to a fixed share name rather than the value loaded from
-        ' configuration.
+        ' An empty printer box falls back to a fixed share on this machine rather than the value
+        ' loaded from configuration.
         If txt_impressora.TextLength = 0 Then
-            Impressora_camb = "localhost\mesa"
+            Impressora_camb = "\\localhost\mesa"
         Else
             Impressora_camb = txt_impressora.Text
         End If

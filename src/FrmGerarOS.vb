@@ -33,7 +33,7 @@ Public Class FrmGerarOS
         ' Both bounds use @data_final, so only orders dated on the picker's day are listed;
         ' date_format drops the time of day. Each row is one order: itens counts its product rows,
         ' qtpedida sums their quantities.
-        Dim sql As String = "SELECT ellenia.nl_separacao1.nunota, codemp, codparc, nomeparc, COUNT(codprod) itens, SUM(qtdneg)qtpedida, controle 
+        Dim sql As String = "SELECT ellenia.nl_separacao1.nunota, codemp, codparc, nomeparc, COUNT(codprod) itens, SUM(qtdneg)qtpedida, MAX(controle) controle 
 FROM ellenia.nl_separacao1  
 where date_format(dtneg, '%Y-%m-%d') between date_format(@data_final, '%Y-%m-%d') and DATE_FORMAT(@data_final, '%Y-%m-%d')
 GROUP BY ellenia.nl_separacao1.nunota, codemp, codparc, nomeparc

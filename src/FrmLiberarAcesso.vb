@@ -65,7 +65,7 @@ Public Class FrmLiberarAcesso
         Catch ex As Exception
             Me.Close()
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
 
         End Try

@@ -206,8 +206,8 @@ Partial Public Class FrmSaidaSelecao
 
             ' Sums every row of the batch, only for orders with devolucaowms 'N'. endereco,
             ' es1_cod and es1_desc are not aggregated, so MySQL takes them from one row of the
-            ' group, and the query needs ONLY_FULL_GROUP_BY off. The address subquery has no LIMIT
-            ' or IFNULL: two matching addresses make the query fail, and none gives NULL.
+            ' group, and the query needs ONLY_FULL_GROUP_BY off. The address subquery takes the
+            ' first of several matching addresses; none gives NULL, and the batch is not found.
             SQL = "SELECT nl.precompra 
                                id, 
                                Round(Sum(nl.qtdrecebida)) 
@@ -223,7 +223,7 @@ Partial Public Class FrmSaidaSelecao
                                 FROM   emidia.endereco 
                                 WHERE  Concat(Lpad(deposito, 2, 0), '.', Lpad(rua, 4, 0), '.', 
                                        Lpad(predio, 4, 0), '.', 
-                                               Lpad(nivel, 2, 0), '.', Lpad(apto, 4, 0)) = nl.endereco) 
+                                               Lpad(nivel, 2, 0), '.', Lpad(apto, 4, 0)) = nl.endereco limit 1) 
                                AS 
                                idendereco 
                         FROM   " & stringTipoBanco & ".es1p p, 
@@ -245,6 +245,7 @@ Partial Public Class FrmSaidaSelecao
 
 
                 Do While leitorDataReader.Read
+                    If IsDBNull(leitorDataReader.Item("idendereco")) Then Exit Do
 
                     wDesc = leitorDataReader.Item("es1_desc")
                     txt_codprod.Text = leitorDataReader.Item("es1_cod")
@@ -307,7 +308,7 @@ Partial Public Class FrmSaidaSelecao
 
             ' Virtual counts area 'V'; otherwise only 'AE' addresses above level 0. SUM without
             ' GROUP BY always returns one row; with no match, es1_cod and es1_desc are NULL and
-            ' quantidade is 0.
+            ' quantidade is 0, and the product is not found.
             If rb_virtual.Checked = True Then
                 SQL = "SELECT p.es1_cod, p.es1_desc, round(ifnull(SUM(qt),0)) quantidade FROM endereco e, " & stringTipoBanco & ".es1p p WHERE codprod = @codprod AND area = 'V' AND p.es1_cod = e.codprod "
             Else
@@ -324,8 +325,8 @@ Partial Public Class FrmSaidaSelecao
 
 
                 Do While leitorDataReader.Read
-
-
+                    ' The one row of an empty SUM carries no product: not found.
+                    If IsDBNull(leitorDataReader.Item("es1_cod")) Then Exit Do
 
                     wDesc = leitorDataReader.Item("es1_desc")
                     txt_codprod.Text = leitorDataReader.Item("es1_cod")
@@ -408,8 +409,8 @@ Partial Public Class FrmSaidaSelecao
 
 
                 Do While leitorDataReader.Read
-
-
+                    ' The one row of an empty SUM carries no product: not found.
+                    If IsDBNull(leitorDataReader.Item("es1_cod")) Then Exit Do
 
                     wDesc = leitorDataReader.Item("es1_desc")
                     txt_codprod.Text = leitorDataReader.Item("es1_cod")
@@ -483,8 +484,8 @@ Partial Public Class FrmSaidaSelecao
 
 
                 Do While leitorDataReader.Read
-
-
+                    ' The one row of an empty SUM carries no product: not found.
+                    If IsDBNull(leitorDataReader.Item("es1_cod")) Then Exit Do
 
                     wDesc = leitorDataReader.Item("es1_desc")
                     txt_codprod.Text = leitorDataReader.Item("es1_cod")
@@ -675,11 +676,13 @@ Partial Public Class FrmSaidaSelecao
     ''' <summary>
     ''' For types 1-2 carrega_saldo already ran inside carregar_produto. This second call looks up
     ''' the product code now in txt_codprod and can overwrite txt_idendereco_saida and txt_saldo for
-    ''' every type.
+    ''' types 1, 2 and 5 to 7.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         carregar_produto()
+        ' Types 3 and 4 take the address and balance from the label; a code not found cleared the screen.
+        If txt_tipo_operacao.Text = "" Or txt_tipo_operacao.Text = "3" Or txt_tipo_operacao.Text = "4" Then Exit Sub
         txt_codprod.Enabled = False
         lbl_descricao.Text = txt_descricao_produto.Text
         txt_qtsaida.Focus()

@@ -56,8 +56,8 @@ Partial Public Class FrmSaidaSelecao
 #End Region
 
     Public Function SoNumeros(ByVal Keyascii As Short) As Short
-        ' Returns 0 to reject the key, and callers treat 0 as "swallow it". Enter, backspace and
-        ' space pass through the Select below.
+        ' Returns 0 to reject the key, and callers treat 0 as "swallow it". Enter and backspace
+        ' pass through the Select below; a space is rejected, as the fields take numbers.
         If InStr("1234567890", Chr(Keyascii)) = 0 Then
             SoNumeros = 0
         Else
@@ -69,7 +69,7 @@ Partial Public Class FrmSaidaSelecao
             Case 13
                 SoNumeros = Keyascii 'aceita o enter
             Case 32
-                SoNumeros = Keyascii 'aceita espaço
+                SoNumeros = 0 'recusa espaço
         End Select
     End Function
 

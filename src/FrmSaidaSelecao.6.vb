@@ -342,7 +342,7 @@ Partial Public Class FrmSaidaSelecao
         Catch ex As Exception
             ' Any failure rolls back myTrans and disposes this form, so the caller must not use
             ' the form afterwards.
-            myTrans.Rollback()
+            If myTrans IsNot Nothing Then myTrans.Rollback()
             Me.Dispose()
         End Try
 
@@ -392,7 +392,7 @@ Partial Public Class FrmSaidaSelecao
 
         Catch ex As Exception
             ' Same failure handling as atualiza_linear: rollback, then the form is disposed.
-            myTrans.Rollback()
+            If myTrans IsNot Nothing Then myTrans.Rollback()
             Me.Dispose()
         End Try
 

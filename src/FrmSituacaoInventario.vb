@@ -80,9 +80,11 @@ Public Class FrmSituacaoInventario
         End If
 
         ' LADO is not a filter in this query; it is kept for verifica_itens_pendentes and
-        ' fechar_inventario. GroupBox2 starts disabled with rb_par checked, so LADO is PAR unless
-        ' that box is enabled.
-        If rb_impar.Checked = True Then
+        ' fechar_inventario. GroupBox2 starts disabled, and then the grid shows both sides, so
+        ' the checks take both ("%").
+        If GroupBox2.Enabled = False Then
+            LADO = "%"
+        ElseIf rb_impar.Checked = True Then
             LADO = "IMPAR"
         ElseIf rb_par.Checked = True Then
             LADO = "PAR"
@@ -266,8 +268,8 @@ Public Class FrmSituacaoInventario
                                     DataGridView1.CurrentRow.Cells("descricao").Value = estoque
                                 End If
                             End If
-                            ' The grid row is marked as entered before the update runs, so it
-                            ' shows D even if the update below throws.
+                            ' The grid row is marked as entered before the update runs; a failed
+                            ' update puts its status back.
                             DataGridView1.CurrentRow.DefaultCellStyle.ForeColor = Color.Blue
                             DataGridView1.CurrentRow.Cells("digitado").Value = "S"
                             DataGridView1.CurrentRow.Cells("status").Value = "D"
@@ -293,6 +295,9 @@ Public Class FrmSituacaoInventario
 
                             Catch ex As Exception
                                 Dim msg1 As String = "ErroAtualizarEndereco"
+                                ' The count was not saved: the row goes back to its status and the user is told.
+                                DataGridView1.CurrentRow.Cells("status").Value = status
+                                MsgBox(msg1 & ": " & ex.Message, MsgBoxStyle.Critical)
                             End Try
                         End If
                     End If
@@ -429,7 +434,7 @@ Public Class FrmSituacaoInventario
         Dim sqlTxt As String = "SELECT DISTINCT DEPOSITO, RUA, PREDIO, NIVEL, APTO, CODPROD, STATUS, TIPOENDER, LADO, CODFILIAL
                                         FROM emidia.inventario
                                         WHERE STATUS    = 'D'
-                                        AND LADO      = @lado
+                                        AND LADO      LIKE @lado
                                         AND TIPOENDER = @tipoender
                                         AND CONTADOR  = @contador
                                         AND RUA       = @rua
@@ -499,7 +504,7 @@ Public Class FrmSituacaoInventario
                                 AND E.CONTADOR   = @contador
                                 AND E.RUA        = @rua
                                 AND E.TIPOENDER  = @tipoender
-                                AND E.LADO       = @lado
+                                AND E.LADO       LIKE @lado
                                 AND E.STATUS     = 'A'
                                 AND E.CODPROD <> 0
                                 ORDER BY E.LADO, E.RUA, E.PREDIO, E.NIVEL, E.APTO, E.CODFILIAL"

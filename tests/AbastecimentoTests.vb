@@ -86,6 +86,8 @@ Public Class AbastecimentoTests
     <Fact>
     Public Sub CriarEnderecoMakesThePickingOfAProductWithout()
         Db.Exec("INSERT INTO ellenia.nl_pesopadrao (codigo, empresa, fentania_area, wmstipoarmazenagem) VALUES (41, 1, 'A', 1)")
+        ' The nearest lower code (40, street 10) places the picking, not the first row read (39, street 30).
+        Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, qt, area, tipoender, situacao, codarmazenagem) VALUES (-1, 1, 30, 7, 0, 1, 39, 0, 'A', 'AP', 'O', 1)")
         Ui.AoAbrirModal = Sub(f)
                               Assert.Equal("10 1 0 3", String.Join(" ", {"txt_rua", "txt_predio", "txt_nivel", "txt_apto"}.Select(Function(n) Achar(f, n).Text)))
                               Clicar(Achar(f, "btn_criar_picking"))

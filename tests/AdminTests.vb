@@ -10,6 +10,10 @@ Public Class AdminTests
     Public Sub AcessoUsuarioRewritesTheGrantsAndTheMenuFollows()
         Db.Exec("DELETE FROM fentania.menu_usuario WHERE idmenu IN (SELECT id FROM fentania.menu WHERE formulario IN ('ProdutosToolStripMenuItem', 'PainelToolStripMenuItem'))")
         Ui.Run(Sub()
+                   ' A first key that is no digit is taken without an error.
+                   menu.AcessoUsuárioToolStripMenuItem.PerformClick()
+                   Telas.FrmLiberarAcesso.txt_operador.Text = "a"
+                   Disparar(Telas.FrmLiberarAcesso.txt_operador, "OnKeyUp", New KeyEventArgs(Keys.A))
                    menu.AcessoUsuárioToolStripMenuItem.PerformClick()
                    Dim tela = Telas.FrmLiberarAcesso
                    tela.txt_operador.Text = "8"

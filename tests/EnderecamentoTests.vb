@@ -28,6 +28,8 @@ Public Class EnderecamentoTests
     Public Sub PutsAwayTheNextPalletAndPrintsItsLabel()
         Db.Exec("INSERT INTO fentania.entrada_ws2 (idcoleta, seqcoleta, codprod, qt, codoperador, nomeoperador) VALUES (777, 12345, 50, 40, 3, 'JOSE')")
         Enderecar()
+        ' An unreachable version server asks for no update.
+        Assert.DoesNotContain(Mensagens, Function(m) m.StartsWith("A versão do seus Sistema"))
         Assert.Equal("50 40 O 777", Db.Valor("SELECT concat_ws(' ', codprod, qt, situacao, numcoleta) FROM fentania.endereco2 WHERE rua = 30 AND nivel = 1"))
         Assert.Equal("0 0 L", Db.Valor("SELECT concat_ws(' ', codprod, qt, situacao) FROM fentania.endereco2 WHERE rua = 30 AND nivel = 2"))
         Assert.Equal("04.0030.0001.01.0001 40 12345", Db.Valor("SELECT concat_ws(' ', endereco, qt, numsequencia) FROM fentania.enderecamento2 WHERE numcoleta = 777"))
@@ -37,6 +39,8 @@ Public Class EnderecamentoTests
         Dim zpl = Etiqueta()
         Assert.Contains("^FDProduto: 50^FS", zpl)
         Assert.Contains("^FD04.0030.0001.01.0001^FS", zpl)
+        ' The pallet code "4", 7, 8 and 5 digits, and its check digit.
+        Assert.Contains("^FD4000000000012345000001^FS", zpl)
         Assert.Equal(zpl.Trim(), Db.Valor("SELECT etiqueta FROM fentania.log_etiqueta2 WHERE numcoleta = 777").ToString.Trim())
     End Sub
 
@@ -65,6 +69,15 @@ Public Class EnderecamentoTests
         Assert.Equal("4 70 1 0 2 25 V", Db.Valor("SELECT concat_ws(' ', deposito, rua, predio, nivel, apto, qt, area) FROM fentania.endereco2 WHERE codprod = 51"))
         Assert.Equal("04.0070.0001.00.0002", Db.Valor("SELECT group_concat(endereco) FROM fentania.enderecamento2 WHERE numcoleta = 779"))
         Assert.Contains("^FD04.0070.0001.00.0002^FS", Etiqueta())
+    End Sub
+
+    <Fact>
+    Public Sub ASelecaoPalletWithNoFreeSlotOpensTheNextOne()
+        Db.Exec("INSERT INTO fentania.dados_logisticos2 (codprod, codfilial, wmsarea, wmsselecao) VALUES (52, 4, 'A', 'S')")
+        Db.Exec("INSERT INTO fentania.endereco2 (deposito, rua, predio, nivel, apto, codprod, qt, tipoender, area, situacao) VALUES (4, 401, 1, 0, 1, 98, 5, 'AP', 'P', 'O')")
+        Db.Exec("INSERT INTO fentania.entrada_ws2 (idcoleta, seqcoleta, codprod, qt) VALUES (783, 555, 52, 8)")
+        Enderecar()
+        Assert.Equal("4 401 1 0 2 52 8", Db.Valor("SELECT concat_ws(' ', deposito, rua, predio, nivel, apto, codprod, qt) FROM fentania.endereco2 WHERE codprod = 52"))
     End Sub
 
     <Fact, Trait("Argumento", "A")>

@@ -20,21 +20,29 @@ Public Class InventarioTests
         Ui.Run(Sub()
                    menu.AberturaContagemToolStripMenuItem.PerformClick()
                    Dim tela = Telas.FrmAberturaInventarioRot
+                   Clicar(tela.btn_add_area)
+                   Assert.Equal(0, tela.dset_area.Tables(0).Rows.Count)
                    tela.cb_localizacao.SelectedIndex = tela.cb_localizacao.FindString(area & " - ")
                    Clicar(tela.btn_add_area)
                    Clicar(tela.btn_gerar)
                End Sub)
     End Sub
 
+    ''' <summary>Lists street 20, round 1, of one address type in Situação Inventário.</summary>
+    Private Function Situacao(tipo As String) As Global.ElleNia.FrmSituacaoInventario
+        menu.SituaçãoInventárioToolStripMenuItem.PerformClick()
+        Dim tela = Telas.FrmSituacaoInventario
+        tela.cb_rua.SelectedIndex = tela.cb_rua.FindStringExact("20")
+        tela.cb_contagem.SelectedIndex = tela.cb_contagem.FindStringExact("1")
+        If tipo = "AE" Then tela.rb_pulmao.Checked = True Else tela.rb_picking.Checked = True
+        Clicar(tela.btn_atualizar)
+        Return tela
+    End Function
+
     ''' <summary>Types the counts of one street and round in Situação Inventário and closes the ticked addresses.</summary>
     Private Sub Contar(tipo As String, contagens As Dictionary(Of String, Integer))
         Ui.Run(Sub()
-                   menu.SituaçãoInventárioToolStripMenuItem.PerformClick()
-                   Dim tela = Telas.FrmSituacaoInventario
-                   tela.cb_rua.SelectedIndex = tela.cb_rua.FindStringExact("20")
-                   tela.cb_contagem.SelectedIndex = tela.cb_contagem.FindStringExact("1")
-                   If tipo = "AE" Then tela.rb_pulmao.Checked = True Else tela.rb_picking.Checked = True
-                   Clicar(tela.btn_atualizar)
+                   Dim tela = Situacao(tipo)
                    For Each linha As DataGridViewRow In tela.DataGridView1.Rows
                        Dim predio = linha.Cells("predio").Value.ToString
                        If Not contagens.ContainsKey(predio) Then Continue For
@@ -83,6 +91,11 @@ Public Class InventarioTests
         Contar("AE", New Dictionary(Of String, Integer) From {{"2", 28}})
         Assert.Equal("20:2:0:80:1:A:0 20:2:0:80:2:D:10 20:2:1:80:1:O:28 20:2:1:80:2:D:30 20:4:1:81:1:A:0 20:4:1:81:2:D:12", Contagem())
         Assert.Equal("Informações gravadas com sucesso", Mensagens.Last())
+        ' An uncounted address on the odd side still stops the processing: the grid shows both sides.
+        Db.Exec("UPDATE fentania.inventario SET status = 'O' WHERE predio = 4")
+        Db.Exec("INSERT INTO fentania.inventario (deposito, rua, predio, nivel, apto, codprod, qt, contador, lado, status, tipoender) VALUES (1, 20, 3, 1, 1, 81, 0, 1, 'IMPAR', 'A', 'AE')")
+        Ui.Run(Sub() Clicar(Situacao("AE").btn_processar))
+        Assert.Equal("Ainda existe produto sem digitar, favor verificar", Mensagens.Last())
     End Sub
 
     <Fact>

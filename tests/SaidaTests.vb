@@ -113,6 +113,11 @@ Public Class SaidaTests
         Db.Exec("INSERT INTO ellenia.nl_coletaceasa (id, qtdrecebida, endereco, es1_cod, precompra) VALUES (5002, 6, '01.0401.0001.01.0001', 70, 880)")
         Db.Exec("INSERT INTO ellenia.nl_cppedcompra (codprecomprai, id_produto, id_empresa, devolucaowms) VALUES (880, 70, 1, 'N')")
         SemEnderecoDeDevolucao("4", "880")
+        Db.Exec("INSERT INTO ellenia.nl_coletaceasa (id, qtdrecebida, endereco, es1_cod, precompra) VALUES (5003, 6, '01.0999.0001.01.0001', 70, 881)")
+        Db.Exec("INSERT INTO ellenia.nl_cppedcompra (codprecomprai, id_produto, id_empresa, devolucaowms) VALUES (881, 70, 1, 'N')")
+        Transferir("4", "", "881", "")
+        Assert.Contains("Etiqueta Não encontrada", Mensagens)
+        Ui.Run(Sub() Assert.True(Telas.FrmSaidaSelecao.Visible))
         Transferir("4", "", "880", "")
         Assert.Equal("101:14 102:5 103:0 104:6 105:6 106:9 107:4", Quantidades())
         Assert.Equal("101:70:SD:6 104:70:ED:6", Movimentos())
@@ -156,6 +161,9 @@ Public Class SaidaTests
         Db.Esvaziar("fentania.movend")
         Transferir("7", "", "70", "2")
         Assert.Equal("Sem Endereços de Pulmão para este processo", Mensagens.Last())
+        ' A product without reserves is not found.
+        Transferir("6", "", "71", "")
+        Assert.Contains("Etiqueta Não encontrada", Mensagens)
         Assert.Equal("101:23 102:5 103:0 104:0 105:3 106:9 107:4 108:5", Quantidades())
         Assert.Equal("", Movimentos())
     End Sub
@@ -168,6 +176,9 @@ Public Class SaidaTests
         Ui.Run(Sub()
                    Dim tela = Telas.FrmSaidaSelecao
                    Assert.Equal("70", tela.txt_codprod.Text)
+                   Dim espaco As New KeyPressEventArgs(" "c)
+                   Disparar(tela.txt_qtsaida, "OnKeyPress", espaco)
+                   Assert.True(espaco.Handled)
                    Disparar(tela, "OnKeyDown", New KeyEventArgs(Keys.Escape))
                    Assert.Equal("", tela.txt_codprod.Text)
                End Sub)
