@@ -528,7 +528,7 @@ Public Class Form1
                     MessageBox.Show("Erro  :" & ex.Message)
                     FrmEnderecamento.Gravar_log("ErroSelect_Abastecer" & loc, ex.ToString)
                 Finally
-                    leitorDataReader.Close()
+                    If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
                     conexaoMySql.Close()
                     conexaoMySql.Dispose()
                     MySqlConnection.ClearAllPools()
@@ -589,7 +589,7 @@ Public Class Form1
             Catch ex As Exception
                 MessageBox.Show("Erro  :" & ex.Message)
             Finally
-                leitorDataReader.Close()
+                If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
                 conexaoMySql.Close()
                 conexaoMySql.Dispose()
                 MySqlConnection.ClearAllPools()

@@ -74,7 +74,7 @@ Public Class FrmAberturaEndereco
             Me.Close()
         Finally
 
-            Me.leitorDataReader.Close()
+            If Me.leitorDataReader IsNot Nothing Then Me.leitorDataReader.Close()
             Me.conexaoMySql.Close()
         End Try
     End Sub
@@ -108,7 +108,7 @@ Public Class FrmAberturaEndereco
             Me.Close()
         Finally
 
-            Me.leitorDataReader.Close()
+            If Me.leitorDataReader IsNot Nothing Then Me.leitorDataReader.Close()
             Me.conexaoMySql.Close()
         End Try
     End Sub
@@ -146,7 +146,7 @@ Public Class FrmAberturaEndereco
             Me.Close()
         Finally
 
-            Me.leitorDataReader.Close()
+            If Me.leitorDataReader IsNot Nothing Then Me.leitorDataReader.Close()
             Me.conexaoMySql.Close()
         End Try
     End Sub
@@ -183,7 +183,7 @@ Public Class FrmAberturaEndereco
             Me.Close()
         Finally
 
-            Me.leitorDataReader.Close()
+            If Me.leitorDataReader IsNot Nothing Then Me.leitorDataReader.Close()
             Me.conexaoMySql.Close()
         End Try
     End Sub
@@ -343,7 +343,7 @@ Public Class FrmAberturaEndereco
             MsgBox("ERRO AO VERIFICAR ENDERECO")
         Finally
 
-            Me.leitorDataReader.Close()
+            If Me.leitorDataReader IsNot Nothing Then Me.leitorDataReader.Close()
             Me.conexaoMySql.Close()
         End Try
         ' If the count fails, valor stays 0, so the location is treated as missing and an insert

@@ -77,7 +77,7 @@ Public Class FrmConsultaProduto
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
         End Try
     End Sub
@@ -145,7 +145,8 @@ Public Class FrmConsultaProduto
         If RadioButton7.Checked Then var_area = "Q"
         If RadioButton8.Checked Then var_area = ""
 
-        ' Cell 0 is CodProd. An empty area means all areas.
+        ' Cell 0 is CodProd. An empty area means all areas. An empty grid has no row to open.
+        If dg_produtos.CurrentRow Is Nothing Then Exit Sub
         Dim frm_enderecoProduto As New FrmEnderecoProduto(dg_produtos.CurrentRow.Cells(0).Value.ToString, var_area)
         frm_enderecoProduto.ShowDialog()
         frm_enderecoProduto = Nothing

@@ -95,7 +95,7 @@ Public Class FrmCriarEndereco
         Catch EX As Exception
             Me.Close()
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
         End Try
         ' This query must run before the address search, because it fills txt_area and
@@ -117,7 +117,7 @@ Public Class FrmCriarEndereco
         Catch EX As Exception
             Me.Close()
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
         End Try
 
@@ -146,7 +146,7 @@ Public Class FrmCriarEndereco
         Catch EX As Exception
             Me.Close()
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
         End Try
         'verificar a ultima posiçao do apto
@@ -168,7 +168,7 @@ Public Class FrmCriarEndereco
             Catch EX As Exception
                 Me.Close()
             Finally
-                leitorDataReader.Close()
+                If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
                 conexaoMySql.Close()
             End Try
         End If

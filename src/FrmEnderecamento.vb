@@ -327,10 +327,10 @@ Public Class FrmEnderecamento
     End Sub
 
     Private Function nomeArquivoINI() As String
-        If System.IO.Directory.Exists("configuracoes\") Then
+        If System.IO.Directory.Exists(Application.StartupPath & "\configuracoes\") Then
 
         Else
-            System.IO.Directory.CreateDirectory("configuracoes\")
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\configuracoes\")
         End If
 
         Dim raiz As String = Application.StartupPath

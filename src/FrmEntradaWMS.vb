@@ -99,8 +99,8 @@ Public Class FrmEntradaWMS
 
     Private Sub Txtnovocamada_Leave(sender As Object, e As EventArgs) Handles txtnovocamada.Leave
         ' Total is lastro times camada; for example, 10 per layer and 5 layers give 50. Empty or
-        ' non-numeric text in either box throws here.
-        txtnovototal.Text = CDbl(txtnovolastro.Text) * CDbl(txtnovocamada.Text)
+        ' non-numeric text in either box counts as 0.
+        txtnovototal.Text = Val(txtnovolastro.Text) * Val(txtnovocamada.Text)
     End Sub
 
     Sub habilitar()
@@ -157,7 +157,7 @@ Public Class FrmEntradaWMS
         leitorDataReader = comandoMySQl.ExecuteReader
 
         encontrado = "N"
-        capacidade = 0
+        capacidade = "0"
         ponto = 0
         contador = 0
 
@@ -337,8 +337,12 @@ Public Class FrmEntradaWMS
         Dim convertedata, dia, mes, ano, data_mover As String
 
         ' txtdtvalidade must follow the exact layout dd/mm/yyyy: day in characters 1-2, month in
-        ' 4-5, year in 7-10. Shorter text throws before anything is written. "dd/mm/yyyy" becomes
-        ' "yyyy-mm-dd" for MySQL.
+        ' 4-5, year in 7-10. Shorter text is refused before anything is written. "dd/mm/yyyy"
+        ' becomes "yyyy-mm-dd" for MySQL.
+        If txtdtvalidade.Text.Length < 10 Then
+            MsgBox("Informe a Data de Validade!", vbCritical, "Atenção")
+            Exit Sub
+        End If
         dia = txtdtvalidade.Text.Substring(0, 2)
         mes = txtdtvalidade.Text.Substring(3, 2)
         ano = txtdtvalidade.Text.Substring(6, 4)

@@ -70,8 +70,9 @@ Public Class FrmEtiquetaPulmao
             End While
 
         Catch ex As Exception
-            ' Any database error closes the whole form instead of reporting it.
-            Me.Close()
+            ' A database error is reported, and the form stays open.
+            MessageBox.Show("Erro  :" & ex.Message)
+            Exit Sub
         Finally
             If leitorDataReader IsNot Nothing Then
                 leitorDataReader.Close()
@@ -81,7 +82,6 @@ Public Class FrmEtiquetaPulmao
             End If
         End Try
 
-        ' This also runs after an error, but the form is already closing by then.
         If lnTotVezes = 0 Then
             MsgBox("Produto não localizado", MsgBoxStyle.Critical, "Não Localizamos")
             Exit Sub

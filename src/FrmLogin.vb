@@ -62,7 +62,7 @@ Public Class FrmLogin
         Catch ex As Exception
             Me.Close()
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
 
             conexaoMySql.Close()
         End Try
@@ -162,7 +162,7 @@ Public Class FrmLogin
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
 
             conexaoMySql.Dispose()
@@ -205,7 +205,7 @@ Public Class FrmLogin
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
 
             conexaoMySql.Close()
 

@@ -158,7 +158,7 @@ Public Class FrmMenuPrincipal
         Catch exc As Exception
             MessageBox.Show("Erro  :" & exc.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             limpar_conexao()
         End Try
@@ -199,7 +199,7 @@ Public Class FrmMenuPrincipal
         Catch exc As Exception
             MessageBox.Show("Erro  :" & exc.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             limpar_conexao()
         End Try
@@ -232,7 +232,7 @@ Public Class FrmMenuPrincipal
         Catch exc As Exception
             MessageBox.Show("Erro  :" & exc.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             limpar_conexao()
         End Try
@@ -288,7 +288,7 @@ Public Class FrmMenuPrincipal
         Catch exc As Exception
             MessageBox.Show("Erro  :" & exc.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             limpar_conexao()
         End Try
 

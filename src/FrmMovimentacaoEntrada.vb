@@ -103,8 +103,7 @@ Public Class FrmMovimentacaoEntrada
 
     End Sub
     ''' <summary>
-    ''' Fills the description for the typed code. It runs on every key release, so a partial code
-    ''' can show the not-found message.
+    ''' Fills the description for the typed code. It runs when Enter is released in the code box.
     ''' </summary>
     Sub consulta_produto()
         Dim conta As Decimal
@@ -135,8 +134,8 @@ Public Class FrmMovimentacaoEntrada
                 txt_descricao.Refresh()
             End While
         Catch ex As Exception
-
-            Close()
+            MessageBox.Show("Erro  :" & ex.Message)
+            Exit Sub
         Finally
             If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
@@ -171,7 +170,8 @@ Public Class FrmMovimentacaoEntrada
     End Function
 
     Private Sub txt_codprod_KeyUp(sender As Object, e As KeyEventArgs) Handles txt_codprod.KeyUp
-        consulta_produto()
+        ' The code is looked up once it is whole, on Enter.
+        If e.KeyCode = Keys.Enter Then consulta_produto()
     End Sub
 
     Private Sub ExportarCSVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarCSVToolStripMenuItem.Click

@@ -22,8 +22,8 @@ Partial Public Class FrmSaidaSelecao
     Private Function nomeArquivoINI() As String
         Dim arquivo As String
         Dim para As String
-        If Not Directory.Exists("configuracoes\") Then
-            Directory.CreateDirectory("configuracoes\")
+        If Not Directory.Exists(Application.StartupPath & "\configuracoes\") Then
+            Directory.CreateDirectory(Application.StartupPath & "\configuracoes\")
         Else
         End If
         para = Application.StartupPath

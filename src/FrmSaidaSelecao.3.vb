@@ -632,6 +632,8 @@ Partial Public Class FrmSaidaSelecao
             contador += 1
 
         Loop
+        leitorDataReader.Close()
+        conexaoMySql.Close()
 
         ' Retry chain on misses, counted in the tentativas field: the 1st miss retries with A, the
         ' 2nd with O, the 3rd with A again, and the 4th shows the message and returns Nothing.

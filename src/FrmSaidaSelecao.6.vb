@@ -25,6 +25,8 @@ Partial Public Class FrmSaidaSelecao
             conexaoMySql.Close()
             conexaoMySql.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
+            leitorDataReader.Close()
+            conexaoMySql.Close()
         Catch ex As Exception
             MsgBox("Erro ao atualizar endereco")
         End Try
@@ -82,6 +84,8 @@ Partial Public Class FrmSaidaSelecao
             conexaoMySql.Close()
             conexaoMySql.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
+            leitorDataReader.Close()
+            conexaoMySql.Close()
         Catch ex As Exception
             MsgBox("Erro ao atualizar endereco")
         End Try
@@ -163,6 +167,8 @@ Partial Public Class FrmSaidaSelecao
             conexaoMySql.Close()
             conexaoMySql.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
+            leitorDataReader.Close()
+            conexaoMySql.Close()
         Catch ex As Exception
             MsgBox("erro ao inserir movimentacao")
         End Try

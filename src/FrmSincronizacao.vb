@@ -60,9 +60,8 @@ Public Class FrmSincronizacao
         ' The process list always includes this copy, so True means a second copy with the same
         ' process name is running.
         If PrevInstance() Then End
-        ' Dir returns "" when the file is not found. This path is relative to the current working
-        ' directory, not the executable's folder.
-        If Dir(Application.ProductName & ".INI") = "" Then
+        ' Dir returns "" when the file is not found. The file sits in the executable's folder.
+        If Dir(Application.StartupPath & "\" & Application.ProductName & ".INI") = "" Then
             Call cmdMSGTemp.PerformClick()
             End
         End If
@@ -101,12 +100,12 @@ Public Class FrmSincronizacao
 
     ''' <summary>
     ''' This runs as a field initializer, when the form is constructed. The folder is created
-    ''' relative to the working directory, but the returned path is under StartupPath.
+    ''' under StartupPath, where the returned path points.
     ''' </summary>
     Private Function nomeArquivoINI() As String
 
-        If System.IO.Directory.Exists("configuracoes\") = False Then
-            System.IO.Directory.CreateDirectory("configuracoes\")
+        If System.IO.Directory.Exists(Application.StartupPath & "\configuracoes\") = False Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\configuracoes\")
         End If
 
         Dim pastaAplicacao As String = Application.StartupPath

@@ -105,7 +105,7 @@ Module Funcoes
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -159,7 +159,7 @@ Module Funcoes
 
         Finally
 
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             MySqlConnection.ClearAllPools()
 
 
@@ -226,7 +226,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Desculpe mas algo fiz errado." & ex.ToString)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -261,7 +261,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Desculpe mas algo fiz errado." & ex.ToString)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -344,7 +344,7 @@ Module Funcoes
             MessageBox.Show("Erro  :" & ex.Message)
             FrmEnderecamento.Gravar_log("ErroSelect_Abastecer" & varComandoSQLSelect, ex.ToString)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -398,8 +398,8 @@ Module Funcoes
                 ' loop calls helpers. AtualizaEndereco, saida_endereco and gravar_Ordem_Servico
                 ' use their own local readers, so they leave it intact. entrada_endereco,
                 ' GeraMovimentacao, retorna_transacao and consulta_area reassign this field and
-                ' would replace it.
-                leitorDataReader = comandoMySQl.ExecuteReader
+                ' would replace it. Closing it closes its connection too.
+                leitorDataReader = comandoMySQl.ExecuteReader(CommandBehavior.CloseConnection)
                 pulmaoencontrado = "N"
                 ' CAPACIDADEPICKING holds the whole need for this run and never shrinks. Only
                 ' Abastecimento tracks how much has been moved so far.
@@ -500,6 +500,8 @@ Module Funcoes
 
             Catch ex As Exception
                 MsgBox("erro:" & ex.ToString)
+            Finally
+                If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             End Try
 
             ' This runs after the loop even when the loop ended in the Catch, so the picking is
@@ -541,7 +543,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Erro ao atualizar endereco" & varComandoSQL)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -573,7 +575,7 @@ Module Funcoes
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             retorna_transacao = varTransacao
 
@@ -620,7 +622,7 @@ Module Funcoes
 
             Finally
 
-                rs.Close()
+                If rs IsNot Nothing Then rs.Close()
                 conexaoMySql.Close()
                 conexaoMySql.Dispose()
                 MySqlConnection.ClearAllPools()
@@ -655,7 +657,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Erro Função saida endereco")
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -709,7 +711,7 @@ Module Funcoes
 
         Finally
 
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -755,7 +757,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Erro função entrada endereco")
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -809,7 +811,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Erro ao atualizar endereco")
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -913,7 +915,7 @@ Module Funcoes
             MsgBox("erro ao inserir movimentacao")
 
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -972,7 +974,7 @@ Module Funcoes
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1009,7 +1011,7 @@ Module Funcoes
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1047,7 +1049,7 @@ Module Funcoes
         Catch ex As Exception
 
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1126,7 +1128,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1179,7 +1181,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN")
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1229,7 +1231,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN")
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1263,7 +1265,7 @@ Module Funcoes
         Catch ex As Exception
             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN" & ex.ToString)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
@@ -1302,7 +1304,7 @@ Module Funcoes
             Return False
 
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
 
         End Try
@@ -1330,7 +1332,7 @@ Module Funcoes
             FrmEnderecamento.TextBox1.Text = "18" & " " & sql
             Return False
         Finally
-            leitorDataReader.Close()
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
             conexaoMySql.Close()
 
         End Try

@@ -96,7 +96,13 @@ Public Class ProdutoTests
                    Dim tela = Telas.FrmMovimentacaoEntrada
                    tela.dtinicial.Value = New Date(2026, 3, 9)
                    tela.dtfinal.Value = New Date(2026, 3, 10)
+                   ' A code being typed is looked up only on Enter.
+                   tela.txt_codprod.Text = "3"
+                   Disparar(tela.txt_codprod, "OnKeyUp", New KeyEventArgs(Keys.D3))
+                   Assert.Empty(Mensagens)
                    tela.txt_codprod.Text = "30"
+                   Disparar(tela.txt_codprod, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("CEBOLA", tela.txt_descricao.Text)
                    Clicar(tela.btn_listar)
                    Assert.Equal(1, tela.DataGridView1.RowCount)
                    Assert.Equal("Pulmão", tela.DataGridView1.Rows(0).Cells("Tipo").Value)
