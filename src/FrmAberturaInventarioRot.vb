@@ -161,6 +161,8 @@ Public Class FrmAberturaInventarioRot
                 ' An exception from the delete, or from any later step, is shown and ends the
                 ' run before the closing message; the list stays for another try.
                 leitorDataReader = comandoMySQl.ExecuteReader()
+                leitorDataReader.Close()
+                conexaoMySql.Close()
             Catch ex As Exception
                 MsgBox(" erro: " & ex.Message())
                 Exit Sub
@@ -231,6 +233,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -287,6 +291,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -307,6 +313,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -324,6 +332,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -356,6 +366,8 @@ Public Class FrmAberturaInventarioRot
                 conexaoMySql.Close()
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader()
+                leitorDataReader.Close()
+                conexaoMySql.Close()
             Catch ex As Exception
                 MsgBox(" erro: " & ex.Message())
                 Exit Sub
@@ -418,6 +430,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -471,6 +485,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -487,6 +503,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -501,6 +519,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -531,6 +551,8 @@ Public Class FrmAberturaInventarioRot
                 conexaoMySql.Close()
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader()
+                leitorDataReader.Close()
+                conexaoMySql.Close()
             Catch ex As Exception
                 MsgBox(" erro: " & ex.Message())
                 Exit Sub
@@ -593,6 +615,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -646,6 +670,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -662,6 +688,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub
@@ -676,6 +704,8 @@ Public Class FrmAberturaInventarioRot
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader()
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox(" erro: " & ex.Message())
                     Exit Sub

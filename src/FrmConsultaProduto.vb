@@ -123,6 +123,7 @@ Public Class FrmConsultaProduto
 
         Dim ds As New DataSet
         da.Fill(ds, "customer")
+        conexaoMySql.Close()
         ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
         dg_produtos.DataSource = Nothing
         dg_produtos.DataSource = ds

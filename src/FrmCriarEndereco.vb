@@ -210,6 +210,8 @@ Public Class FrmCriarEndereco
         conexaoMySql.Close()
         conexaoMySql.Open()
         leitorDataReader = comandoMySQl.ExecuteReader()
+        leitorDataReader.Close()
+        conexaoMySql.Close()
     End Sub
 
 End Class

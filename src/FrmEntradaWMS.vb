@@ -150,6 +150,7 @@ Public Class FrmEntradaWMS
                       AND e.TIPOENDER = 'AP' 
                       AND e.deposito = 1"
 
+        conexaoMySql.Close()
         conexaoMySql = New MySql.Data.MySqlClient.MySqlConnection(stringConexao)
         comandoMySQl = New MySql.Data.MySqlClient.MySqlCommand(varsql, conexaoMySql)
         comandoMySQl.Parameters.AddWithValue("@codigo", txt_codprod.Text)
@@ -176,6 +177,8 @@ Public Class FrmEntradaWMS
             total = leitorDataReader.Item("TOTAL_CAIXAS").ToString
             contador = contador + 1
         Loop
+        leitorDataReader.Close()
+        conexaoMySql.Close()
 
         ' A NULL CAPACIDADEPICKING reads back as "", which makes entering the pulmão data
         ' compulsory.
@@ -280,6 +283,8 @@ Public Class FrmEntradaWMS
             descricao = leitorDataReader.Item("DESCRICAO")
             ContEncontrado = ContEncontrado + 1
         Loop
+        leitorDataReader.Close()
+        conexaoMySql.Close()
 
 
         If ContEncontrado = 0 Then
@@ -417,6 +422,8 @@ Public Class FrmEntradaWMS
                 conexaoMySql.Close()
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader
+                leitorDataReader.Close()
+                conexaoMySql.Close()
 
             Catch ex As Exception
                 MsgBox("algo deu errado ao gravar lastro e camada do produto" & ex.ToString)
@@ -505,6 +512,8 @@ Public Class FrmEntradaWMS
             vEncontrado = True
 
         Loop
+        leitorDataReader.Close()
+        conexaoMySql.Close()
 
         ' When no slot is free, enderecar retries itself with a wider search. The first miss tries
         ' "A", the second tries "O", the third tries "A" again, and a fourth gives up with a
@@ -571,6 +580,8 @@ Public Class FrmEntradaWMS
                 conexaoMySql.Close()
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader
+                leitorDataReader.Close()
+                conexaoMySql.Close()
 
             Catch ex As Exception
                 MsgBox("Algo deu errado ao alcar o produto" & ex.ToString)
@@ -607,6 +618,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
 
                 Catch ex As Exception
                     MsgBox("Algo deu errado ao alcar o produto" & ex.ToString)
@@ -645,6 +658,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox("Algo deu errado" & ex.ToString)
                 End Try
@@ -675,6 +690,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox("Algo deu errado" & ex.ToString)
                 End Try
@@ -711,6 +728,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
 
                 Catch ex As Exception
                     MsgBox("Algo deu errado" & ex.ToString)
@@ -772,6 +791,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
 
                 Catch ex As Exception
                     MsgBox("Algo deu errado ao alcar o produto" & ex.ToString)
@@ -805,6 +826,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox("Algo deu errado" & ex.ToString)
                 End Try
@@ -835,6 +858,8 @@ Public Class FrmEntradaWMS
                     conexaoMySql.Close()
                     conexaoMySql.Open()
                     leitorDataReader = comandoMySQl.ExecuteReader
+                    leitorDataReader.Close()
+                    conexaoMySql.Close()
                 Catch ex As Exception
                     MsgBox("Algo deu errado" & ex.ToString)
                 End Try

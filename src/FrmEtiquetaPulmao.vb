@@ -141,6 +141,7 @@ Public Class FrmEtiquetaPulmao
         ' Create a new dataset object to fill with data and fill it.
         Dim dt As New DataSet
         dataAdapter.Fill(dt, "customer")
+        conexaoMySql.Close()
 
         dg_impressao.DataSource = dt
         dg_impressao.DataMember = "customer"
@@ -192,6 +193,7 @@ Public Class FrmEtiquetaPulmao
         ' Create a new dataset object to fill with data and fill it.
         Dim dt As New DataSet
         dataAdapter.Fill(dt, "customer")
+        conexaoMySql.Close()
 
         dg_impressao.DataSource = dt
         dg_impressao.DataMember = "customer"
@@ -511,6 +513,7 @@ Public Class FrmEtiquetaPulmao
         ' Create a new dataset object to fill with data and fill it.
         Dim dt As New DataSet
         dataAdapter.Fill(dt, "customer")
+        conexaoMySql.Close()
 
         DataGridView1.DataSource = dt
         DataGridView1.DataMember = "customer"
@@ -529,6 +532,7 @@ Public Class FrmEtiquetaPulmao
         ' Button3 prints from dg_impressao, not DataGridView1, so this second fill is what
         ' supplies the AE labels. DataGridView1 only shows the user the same rows.
         dataAdapter.Fill(dt1, "customer")
+        conexaoMySql.Close()
 
         dg_impressao.DataSource = dt1
         dg_impressao.DataMember = "customer"

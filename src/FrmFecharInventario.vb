@@ -270,6 +270,8 @@ Public Class FrmFecharInventario
             End If
 
         End While
+        reader.Close()
+        conexao.Close()
         ' Location movements must be generated while inventario still holds the counted rows and
         ' before atualiza_enderecos overwrites endereco with the counted values.
         Dim cCodprod As String = ""
@@ -356,6 +358,8 @@ Public Class FrmFecharInventario
                     MySqlConnection.ClearAllPools()
                     conexaoMySql1.Open()
                     reader = comandoEndereco.ExecuteReader()
+                    reader.Close()
+                    conexaoMySql1.Close()
                 Catch ex As Exception
                     falhaFechamento = True
                     MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN 8", vbOKOnly)
@@ -428,6 +432,8 @@ Public Class FrmFecharInventario
             conexaoMySql1.Open()
             Dim comandoMySQl As New MySqlCommand(sql, conexaoMySql1)
             Dim leitorDataReader10 As MySqlDataReader = comandoMySQl.ExecuteReader
+            leitorDataReader10.Close()
+            conexaoMySql1.Close()
 
         Catch ex As Exception
             MsgBox("erro ao criar historico", vbOKOnly)
@@ -456,6 +462,8 @@ Public Class FrmFecharInventario
             conexaoMySql1.Open()
             Dim comandoMySQl As New MySqlCommand(qrydeletetabimport, conexaoMySql1)
             Dim leitorDataReader1 As MySqlDataReader = comandoMySQl.ExecuteReader
+            leitorDataReader1.Close()
+            conexaoMySql1.Close()
         Catch ex As Exception
             MsgBox("erro ao criar historico", vbOKOnly)
         End Try
@@ -469,6 +477,8 @@ Public Class FrmFecharInventario
             conexaoMySql1.Open()
             Dim comandoMySQl As New MySqlCommand(qrydeletetabimport, conexaoMySql1)
             Dim leitorDataReader2 As MySqlDataReader = comandoMySQl.ExecuteReader
+            leitorDataReader2.Close()
+            conexaoMySql1.Close()
         Catch ex As Exception
             MsgBox("erro ao criar historico", vbOKOnly)
         End Try
@@ -537,7 +547,7 @@ Public Class FrmFecharInventario
                 comando1.Parameters.AddWithValue("@predio", predio)
                 comando1.Parameters.AddWithValue("@nivel", nivel)
                 comando1.Parameters.AddWithValue("@apto", apto)
-                Dim reader10 As MySqlDataReader = comando1.ExecuteReader()
+                Dim reader10 As MySqlDataReader = comando1.ExecuteReader(CommandBehavior.CloseConnection)
                 While reader10.Read
 
                     deposito_inv = reader10("deposito")
@@ -600,6 +610,8 @@ Public Class FrmFecharInventario
                             comandoMov.Parameters.AddWithValue("@versao", My.Application.Info.Version.ToString)
                             comandoMov.Parameters.AddWithValue("@numtrans", numtrans)
                             reader = comandoMov.ExecuteReader()
+                            reader.Close()
+                            conexaoMySql1.Close()
 
                         Catch ex As Exception
                             falhaFechamento = True
@@ -647,6 +659,8 @@ Public Class FrmFecharInventario
                             comandoMov.Parameters.AddWithValue("@versao", My.Application.Info.Version.ToString)
                             comandoMov.Parameters.AddWithValue("@numtrans", numtrans)
                             reader = comandoMov.ExecuteReader()
+                            reader.Close()
+                            conexaoMySql1.Close()
 
                         Catch ex As Exception
                             falhaFechamento = True
@@ -694,6 +708,8 @@ Public Class FrmFecharInventario
                             comandoMov.Parameters.AddWithValue("@versao", My.Application.Info.Version.ToString)
                             comandoMov.Parameters.AddWithValue("@numtrans", numtrans)
                             reader = comandoMov.ExecuteReader()
+                            reader.Close()
+                            conexaoMySql1.Close()
 
                         Catch ex As Exception
                             falhaFechamento = True
@@ -704,6 +720,7 @@ Public Class FrmFecharInventario
                     End If
 
                 End While
+                reader10.Close()
 
 
             End While
@@ -819,6 +836,8 @@ Public Class FrmFecharInventario
                             comandoMov.Parameters.AddWithValue("@versao", My.Application.Info.Version.ToString)
                             comandoMov.Parameters.AddWithValue("@numtrans", numtrans)
                             reader = comandoMov.ExecuteReader()
+                            reader.Close()
+                            conexaoMov.Close()
 
                         Catch ex As Exception
                             falhaFechamento = True
@@ -866,6 +885,8 @@ Public Class FrmFecharInventario
                             comandoMov.Parameters.AddWithValue("@versao", My.Application.Info.Version.ToString)
                             comandoMov.Parameters.AddWithValue("@numtrans", numtrans)
                             reader = comandoMov.ExecuteReader()
+                            reader.Close()
+                            conexaoMov.Close()
 
                         Catch ex As Exception
                             falhaFechamento = True
@@ -913,6 +934,8 @@ Public Class FrmFecharInventario
                             comandoMov.Parameters.AddWithValue("@versao", My.Application.Info.Version.ToString)
                             comandoMov.Parameters.AddWithValue("@numtrans", numtrans)
                             reader = comandoMov.ExecuteReader()
+                            reader.Close()
+                            conexaoMov.Close()
 
                         Catch ex As Exception
                             falhaFechamento = True
@@ -922,6 +945,8 @@ Public Class FrmFecharInventario
                     End If
 
                 End While
+                reader1.Close()
+                conexao1.Close()
 
             End While
         Catch ex As Exception

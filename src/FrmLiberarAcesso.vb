@@ -190,6 +190,8 @@ Public Class FrmLiberarAcesso
             conexaoMySql.Open()
 
             leitorDataReader = comandoMySQl.ExecuteReader()
+            leitorDataReader.Close()
+            conexaoMySql.Close()
 
         Catch ex As Exception
             MsgBox(ex.Source & vbNewLine & ex.Message)
@@ -228,6 +230,8 @@ Public Class FrmLiberarAcesso
                         conexaoMySql.Open()
 
                         leitorDataReader = comandoMySQl.ExecuteReader()
+                        leitorDataReader.Close()
+                        conexaoMySql.Close()
 
                     Catch ex As Exception
                         MsgBox(ex.Source & vbNewLine & ex.Message)

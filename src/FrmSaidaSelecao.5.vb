@@ -562,6 +562,8 @@ Partial Public Class FrmSaidaSelecao
 
                             End If
                         End While
+                        leitorDataReader.Close()
+                        conexaoMySql.Close()
                     End If
 
                     ' This is a separate If, not an ElseIf of type 5. Type 5 falls into the ElseIf
@@ -736,6 +738,8 @@ Partial Public Class FrmSaidaSelecao
 
                             End If
                         End While
+                        leitorDataReader.Close()
+                        conexaoMySql.Close()
 
                         ' The exits above are written per source row, but the picking gets a
                         ' single "EP" entry for the total in contQT. For that reason this step

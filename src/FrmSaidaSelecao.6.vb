@@ -311,6 +311,8 @@ Partial Public Class FrmSaidaSelecao
             conexaoMySql.Close()
             conexaoMySql.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
+            leitorDataReader.Close()
+            conexaoMySql.Close()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -449,6 +451,8 @@ Partial Public Class FrmSaidaSelecao
                 conexaoMySql.Close()
                 conexaoMySql.Open()
                 leitorDataReader = comandoMySQl.ExecuteReader()
+                leitorDataReader.Close()
+                conexaoMySql.Close()
 
             Catch ex As Exception
                 Dim wfile = "ErroAtualizarEndereco"
@@ -501,6 +505,8 @@ Partial Public Class FrmSaidaSelecao
             conexaoMySql.Close()
             conexaoMySql.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
+            leitorDataReader.Close()
+            conexaoMySql.Close()
 
 
         Catch ex As Exception

@@ -109,6 +109,7 @@ Public Class FrmSaidaVirtual
         Dim DS As New DataSet()
         ' The table name "customer" must match the DataMember set on the grid.
         comandoMySQLAdapter.Fill(DS, "customer")
+        conexaoMySql.Close()
 
         ' Mono's grid cannot rebind auto-sized columns over its old rows, so they go first.
         DataGridView1.DataSource = Nothing

@@ -292,6 +292,8 @@ Public Class FrmSituacaoInventario
                                 conexaoMySql.Close()
                                 conexaoMySql.Open()
                                 leitorDataReader = comandoMySQl.ExecuteReader()
+                                leitorDataReader.Close()
+                                conexaoMySql.Close()
 
                             Catch ex As Exception
                                 Dim msg1 As String = "ErroAtualizarEndereco"
@@ -469,6 +471,8 @@ Public Class FrmSituacaoInventario
                 ladoLido = leitorDataReader("LADO")
 
             End While
+            leitorDataReader.Close()
+            conexaoMySql.Close()
         Catch ex As Exception
         End Try
 

@@ -48,6 +48,7 @@ Public Class FrmUsuarioMobile
         Dim ds1 As New DataSet
 
         da1.Fill(ds1, "customer")
+        Funcoes.conexaoMySql1.Close()
 
         DataGridView1.DataSource = ds1
         DataGridView1.DataMember = "customer"
@@ -148,6 +149,8 @@ Public Class FrmUsuarioMobile
         Catch ex As Exception
             MsgBox(ex.Source & vbNewLine & ex.Message)
         Finally
+            If leitorDataReader IsNot Nothing Then leitorDataReader.Close()
+            If conexaoMySql IsNot Nothing Then conexaoMySql.Close()
             comandoOleDb = Nothing
             textoSql = Nothing
         End Try

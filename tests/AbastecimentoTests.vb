@@ -30,6 +30,7 @@ Public Class AbastecimentoTests
 
     <Fact>
     Public Sub ListsTheDaysNeedsAndSuppliesFromTwoReserves()
+        Dim abertas = Db.Abertas()
         Dim saldoMostrado As String = Nothing
         Ui.AoAbrirModal = Sub(f) saldoMostrado = Achar(f, "txt_saldo_picking").Text & " " & Achar(f, "txt_necessidade").Text
         Ui.Run(Sub()
@@ -49,6 +50,8 @@ Public Class AbastecimentoTests
                      Db.Valor("SELECT group_concat(concat_ws(':', codendereco, codprod, codoper, qt) SEPARATOR ' ') FROM fentania.movend").ToString.Split(" "c).OrderBy(Function(x) x))
         Assert.Equal("2>1:10:ALFACE 3>1:15:ALFACE", Db.Valor("SELECT group_concat(concat(idendereco, '>', idenderecod, ':', qt + 0, ':', descricao) ORDER BY idendereco SEPARATOR ' ') FROM fentania.ordemservico WHERE numabastecimento = @p0 AND codprod = 40", numtrans))
         Assert.Equal("40:30:1:2026-03-10 42:2:4:2026-03-10", Db.Valor("SELECT group_concat(concat_ws(':', codprod, quantidade, idendereco, data_lista) ORDER BY codprod SEPARATOR ' ') FROM fentania.abastecimento_item WHERE numtransacao = @p0", numtrans))
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     ''' <summary>The second reserve is weighed against the 15 still missing, also when it holds exactly the whole need (25).</summary>
@@ -85,6 +88,7 @@ Public Class AbastecimentoTests
 
     <Fact>
     Public Sub CriarEnderecoMakesThePickingOfAProductWithout()
+        Dim abertas = Db.Abertas()
         Db.Exec("INSERT INTO ellenia.nl_pesopadrao (codigo, empresa, fentania_area, wmstipoarmazenagem) VALUES (41, 1, 'A', 1)")
         ' The nearest lower code (40, street 10) places the picking, not the first row read (39, street 30).
         Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, qt, area, tipoender, situacao, codarmazenagem) VALUES (-1, 1, 30, 7, 0, 1, 39, 0, 'A', 'AP', 'O', 1)")
@@ -102,5 +106,7 @@ Public Class AbastecimentoTests
                End Sub)
         Assert.Equal({"Deseja realmente Criar este endereco?", "Criado Endereço com Sucesso"}, Mensagens)
         Assert.Equal("1 10 1 0 3 AP A O", Db.Valor("SELECT concat_ws(' ', deposito, rua, predio, nivel, apto, tipoender, area, situacao) FROM fentania.endereco WHERE codprod = 41"))
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class

@@ -8,6 +8,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub AcessoUsuarioRewritesTheGrantsAndTheMenuFollows()
+        Dim abertas As Long
         Db.Exec("DELETE FROM fentania.menu_usuario WHERE idmenu IN (SELECT id FROM fentania.menu WHERE formulario IN ('ProdutosToolStripMenuItem', 'PainelToolStripMenuItem'))")
         Ui.Run(Sub()
                    ' A first key that is no digit is taken without an error.
@@ -32,6 +33,7 @@ Public Class AdminTests
                    Assert.Equal(True, acesso.Cells(0).Value)
                    acesso.Cells(0).Value = False
                    produtos.Cells(0).Value = True
+                   abertas = Db.Abertas()
                    Clicar(tela.btn_gravar)
                    Assert.True(menu.ProdutosToolStripMenuItem.Enabled)
                    Assert.False(menu.AcessoUsuárioToolStripMenuItem.Enabled)
@@ -39,10 +41,13 @@ Public Class AdminTests
         Assert.Equal(1L, Db.Valor("SELECT count(*) FROM fentania.menu_usuario u JOIN fentania.menu m ON m.id = u.idmenu WHERE u.codusuario = 7 AND m.formulario = 'ProdutosToolStripMenuItem'"))
         Assert.Equal(0L, Db.Valor("SELECT count(*) FROM fentania.menu_usuario u JOIN fentania.menu m ON m.id = u.idmenu WHERE u.codusuario = 7 AND m.formulario IN ('AcessoUsuárioToolStripMenuItem', 'PainelToolStripMenuItem')"))
         Assert.Equal("Processo executado!" & vbNewLine & vbNewLine & "Operador: 7", Mensagens.Last())
+        ' Saving leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     <Fact>
     Public Sub UsuarioMobileCreatesAndEditsAnOperator()
+        Dim abertas = Db.Abertas()
         Db.Exec("INSERT INTO fentania.usuario (nome, matricula, senha) VALUES ('ANA', '100', '1111'), ('JOAO', '200', '2222')")
         Ui.Run(Sub()
                    menu.UsuárioMobileToolStripMenuItem.PerformClick()
@@ -66,5 +71,7 @@ Public Class AdminTests
         Assert.StartsWith("ANA 100 1111|JOAO PAULO 200 2222|PEDRO 300 ",
                           Db.Valor("SELECT group_concat(concat(nome, ' ', matricula, ' ', senha) ORDER BY id SEPARATOR '|') FROM fentania.usuario"))
         Assert.Equal(New String() {"Gravado com Sucesso", "Gravado com Sucesso"}, Mensagens)
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class

@@ -27,6 +27,22 @@ Public Module Db
         End Using
     End Function
 
+    ''' <summary>
+    ''' The program's connections still open on the server, once the idle pooled ones are let go. The relay
+    ''' closes the server's side of a closed connection a moment later, so this waits up to 2 s for the count
+    ''' to come down to ate.
+    ''' </summary>
+    Public Function Abertas(Optional ate As Long = Long.MaxValue) As Long
+        Dim n As Long
+        For i = 1 To 20
+            MySqlConnection.ClearAllPools()
+            n = CLng(Valor("SELECT count(*) FROM information_schema.processlist WHERE user = 'ellenia'"))
+            If n <= ate Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return n
+    End Function
+
     ''' <summary>Empties the tables a test fills.</summary>
     Public Sub Esvaziar(ParamArray tabelas() As String)
         For Each t In tabelas

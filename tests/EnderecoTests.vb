@@ -50,6 +50,7 @@ Public Class EnderecoTests
 
     <Fact>
     Public Sub EtiquetaPickingListsByRangeOrProductAndPrintsEachRow()
+        Dim abertas = Db.Abertas()
         Db.Exec("INSERT INTO sglinx.es1p (es1_cod, es1_desc) VALUES (60, 'MAMAO'), (61, 'MELAO')")
         Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, tipoender, area) VALUES " &
                 "(11, 1, 3, 1, 0, 1, 60, 'AP', 'B'), (12, 1, 3, 2, 0, 1, 61, 'AP', 'B'), (13, 1, 3, 3, 0, 1, 60, 'AP', 'B'), (14, 1, 3, 2, 1, 1, 0, 'AE', 'A')")
@@ -74,10 +75,13 @@ Public Class EnderecoTests
         Dim zpl = File.ReadAllText("impressora.zpl")
         Assert.Contains("MELAO", zpl)
         Assert.Contains("^FD7000000012^FS", zpl)
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     <Fact>
     Public Sub EtiquetaPulmaoListsTheReservesOfTheRangeAndPrintsThem()
+        Dim abertas = Db.Abertas()
         Db.Exec("INSERT INTO fentania.endereco (idendereco, deposito, rua, predio, nivel, apto, codprod, tipoender, area) VALUES " &
                 "(21, 1, 8, 1, 1, 1, 0, 'AE', 'A'), (22, 1, 8, 1, 2, 1, 5, 'AE', 'A'), (23, 1, 8, 1, 0, 1, 60, 'AP', 'B')")
         Ui.Run(Sub()
@@ -98,5 +102,7 @@ Public Class EnderecoTests
         Assert.Contains("^FDEndereço Pulmão^FS", zpl)
         Assert.Contains("^FD   000022^FS", zpl)
         Assert.DoesNotContain("000021", zpl)
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class

@@ -24,7 +24,10 @@ Public Class InventarioTests
                    Assert.Equal(0, tela.dset_area.Tables(0).Rows.Count)
                    tela.cb_localizacao.SelectedIndex = tela.cb_localizacao.FindString(area & " - ")
                    Clicar(tela.btn_add_area)
+                   Dim abertas = Db.Abertas()
                    Clicar(tela.btn_gerar)
+                   ' Opening the count leaves no connection of its own open.
+                   Assert.True(Db.Abertas(abertas) <= abertas)
                End Sub)
     End Sub
 
@@ -48,7 +51,10 @@ Public Class InventarioTests
                        If Not contagens.ContainsKey(predio) Then Continue For
                        tela.DataGridView1.CurrentCell = linha.Cells("qt")
                        linha.Cells("qt").Value = contagens(predio)
+                       Dim abertas = Db.Abertas()
                        Disparar(tela.DataGridView1, "OnCellEndEdit", New DataGridViewCellEventArgs(linha.Cells("qt").ColumnIndex, linha.Index))
+                       ' Saving the count leaves no connection open.
+                       Assert.True(Db.Abertas(abertas) <= abertas)
                        linha.Cells(tela.dgvSelecao.Index).Value = True
                    Next
                    tela.FecharItemToolStripMenuItem.PerformClick()
@@ -131,7 +137,10 @@ Public Class InventarioTests
                    Dim linhas = tela.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", {"codprod", "Picking", "Pulmao", "Antes", "Diferenca"}.Select(Function(c) r.Cells(c).Value)))
                    Assert.Equal({"80 12 25 40 -3", "81 0 14 12 2"}, linhas)
                    Assert.True(tela.btn_fechar.Enabled)
+                   Dim abertas = Db.Abertas()
                    Clicar(tela.btn_fechar)
+                   ' Closing leaves no connection of its own open.
+                   Assert.True(Db.Abertas(abertas) <= abertas)
                End Sub)
         Assert.Equal("Inventario Atualizado com Sucesso", Mensagens.Last())
         Assert.Equal("201:80:12 202:80:25 203:81:14 204:80:7", Db.Valor("SELECT group_concat(concat_ws(':', idendereco, codprod, qt) ORDER BY idendereco SEPARATOR ' ') FROM fentania.endereco"))

@@ -56,6 +56,7 @@ Public Class ProdutoTests
 
     <Fact>
     Public Sub ConsultaProdutosTotalsByAreaAndListsTheAddresses()
+        Dim abertas = Db.Abertas()
         Db.Exec("INSERT INTO fentania.endereco (deposito, rua, predio, nivel, apto, codprod, qt, area, situacao) VALUES " &
                 "(1, 5, 1, 1, 1, 30, 10, 'A', 'O'), (1, 5, 1, 2, 1, 30, 15, 'A', 'O'), (1, 401, 1, 1, 1, 30, 4, 'P', 'O'), (1, 5, 2, 1, 1, 30, 0, 'A', 'L')")
         Dim enderecos As List(Of String) = Nothing
@@ -81,6 +82,8 @@ Public Class ProdutoTests
                    Disparar(tela.dg_produtos, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
                End Sub)
         Assert.Equal({"1.5.1.1.1.10", "1.5.1.2.1.15"}, enderecos)
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     <Fact>

@@ -59,6 +59,7 @@ Public Class SaidaTests
 
     <Fact>
     Public Sub PickingTakesFromTheSelecaoToThePicking()
+        Dim abertas = Db.Abertas()
         Transferir("1", "1", "70", "8")
         Assert.Equal("101:12 102:13 103:0 104:0 105:6 106:9 107:4", Quantidades())
         Assert.Equal("101:70:SS:8 102:70:ES:8", Movimentos())
@@ -67,10 +68,13 @@ Public Class SaidaTests
         Assert.Contains("01.0010.0002.00.0001", File.ReadAllText("impressora.zpl"))
         Assert.Equal("Executado com Sucesso", Mensagens.Last())
         Ui.Run(Sub() Assert.Equal("", Telas.FrmSaidaSelecao.txt_codprod.Text))
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     <Fact>
     Public Sub PulmaoTakesToTheFirstFreeReserveOfTheProductsArea()
+        Dim abertas = Db.Abertas()
         Db.Exec("INSERT INTO ellenia.nl_pesopadrao (codigo, empresa, fentania_area) VALUES (70, 1, 'A')")
         Transferir("2", "1", "70", "8")
         Assert.Equal("101:12 102:5 103:8 104:0 105:6 106:9 107:4", Quantidades())
@@ -78,6 +82,8 @@ Public Class SaidaTests
         Assert.Equal("101:70:SS:8 103:70:ES:8", Movimentos())
         Assert.Equal("101>103:8", Ordens())
         UmaTransacao()
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     ''' <summary>With no free return address (D) nothing leaves the source.</summary>
@@ -128,6 +134,7 @@ Public Class SaidaTests
 
     <Fact>
     Public Sub PulmaoParaPickingDrainsTheReservesOrTakesWhatIsMissingFromTheNext()
+        Dim abertas = Db.Abertas()
         Transferir("5", "1", "70", "15")
         Assert.Equal("101:20 102:20 103:0 104:0 105:0 106:0 107:4", Quantidades())
         Assert.Equal("105:70:SA:6 106:70:SA:9 102:70:EP:15", Movimentos())
@@ -139,10 +146,13 @@ Public Class SaidaTests
         Transferir("5", "1", "70", "10")
         Assert.Equal("101:20 102:30 103:0 104:0 105:0 106:5 107:4", Quantidades())
         Assert.Equal("105:70:SA:6 106:70:SA:4 102:70:EP:10", Movimentos())
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     <Fact>
     Public Sub PulmaoParaSelecaoDrainsTheReservesOrTakesWhatIsMissingFromTheNext()
+        Dim abertas = Db.Abertas()
         Transferir("6", "", "70", "15")
         Assert.Equal("101:35 102:5 103:0 104:0 105:0 106:0 107:4", Quantidades())
         Assert.Equal("105:70:SP:6 106:70:SP:9 101:70:EP:15", Movimentos())
@@ -152,6 +162,8 @@ Public Class SaidaTests
         Transferir("6", "", "70", "10")
         Assert.Equal("101:45 102:5 103:0 104:0 105:0 106:5 107:4", Quantidades())
         Assert.Equal("105:70:SP:6 106:70:SP:4 101:70:EP:10", Movimentos())
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
     <Fact>
@@ -186,6 +198,7 @@ Public Class SaidaTests
 
     <Fact>
     Public Sub F8AndTheMenuListTheVirtualAndSelecaoStock()
+        Dim abertas = Db.Abertas()
         Dim virtual As String = Nothing
         Ui.AoAbrirModal = Sub(f) virtual = CType(f, Global.ElleNia.FrmSaidaVirtual).lbl_titulo.Text & " " & CType(f, Global.ElleNia.FrmSaidaVirtual).DataGridView1.RowCount
         Ui.Run(Sub() menu.SaidaProcessadosToolStripMenuItem.PerformClick())
@@ -199,5 +212,7 @@ Public Class SaidaTests
                    Clicar(lista.Button2)
                    Assert.Equal(7.0, lista.DataGridView1.Rows(0).Cells("Quantidade").Value)
                End Sub)
+        ' The job leaves no connection of its own open.
+        Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class
