@@ -705,12 +705,11 @@ Partial Public Class FrmSaidaSelecao
                                             imprimir_volume(NovoidEndereco, 6)
                                             contQT += novoQTSaidaRestante
                                         Else
-                                            ' As in type 5, when the rest of
-                                            ' the request is below the row quantity, just that
-                                            ' amount is moved, contQT is set to the request, and
-                                            ' the loop ends at once. For example, with a request
-                                            ' of 12 and a row of 20, 12 is moved and no further
-                                            ' rows are read.
+                                            ' As in type 5, when the rest of the request is below
+                                            ' the row quantity, just that amount is moved, contQT
+                                            ' is set to the request, and the loop ends at once.
+                                            ' For example, with a request of 12 and a row of 20,
+                                            ' 12 is moved and no further rows are read.
                                             Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
                                             If novoQTSaidaRestante < CDbl(nQt) Then
                                                 contQT = CDbl(QTSaidaRestante)

@@ -297,7 +297,8 @@ Public Class FrmSituacaoInventario
 
                             Catch ex As Exception
                                 Dim msg1 As String = "ErroAtualizarEndereco"
-                                ' The count was not saved: the row goes back to its status and the user is told.
+                                ' The count was not saved: the row goes back to its status and the
+                                ' user is told.
                                 DataGridView1.CurrentRow.Cells("status").Value = status
                                 MsgBox(msg1 & ": " & ex.Message, MsgBoxStyle.Critical)
                             End Try
