@@ -568,8 +568,6 @@ Public Class Form1
                     total_area_acrescentada = total_area_acrescentada + 1
                     Label3.Text = total_area_acrescentada
                 Else
-                    total_area_concluida = total_area_concluida + 1
-                    Label4.Text = total_area_concluida
                     Try
                         Dim sql_update = "update emidia.endereco set codprod = @produto, situacao = 'O', status = 'S', QT = 0 where rua = @rua and predio = @predio and nivel = @nivel and apto = @apto and deposito = @deposito"
                         conexaoMySql = New MySqlConnection(stringConexao)
@@ -581,6 +579,9 @@ Public Class Form1
                         MySqlConnection.ClearAllPools()
                         conexaoMySql.Open()
                         leitorDataReader = comandoMySQl.ExecuteReader()
+                        ' Counted once written, as the insert above is.
+                        total_area_concluida = total_area_concluida + 1
+                        Label4.Text = total_area_concluida
                     Catch ex As Exception
                         MessageBox.Show("Erro  :" & ex.Message)
                     End Try

@@ -161,6 +161,10 @@ Public Class FrmEntradaWMS
         capacidade = "0"
         ponto = 0
         contador = 0
+        ' A product without a picking slot reads no pallet data, so the last product's must not stay.
+        lastro = "0"
+        camada = "0"
+        total = "0"
 
         Do While leitorDataReader.Read
             deposito = leitorDataReader.Item("deposito").ToString
@@ -211,8 +215,9 @@ Public Class FrmEntradaWMS
             obrigadados = True
         End If
 
-        ' With no picking slot, the screen shows depósito 1 and zeros for the address. The pallet
-        ' type defaults to 1 before entry is enabled.
+        ' With no picking slot, the screen shows depósito 1 and zeros for the address and the
+        ' picking data. The pallet type defaults to 1 before entry is enabled, without Completar
+        ' Picking.
         If contador = 0 Then
 
             txtdeposito.Text = 1
@@ -220,10 +225,16 @@ Public Class FrmEntradaWMS
             txtpredio.Text = 0
             txtnivel.Text = 0
             txtapto.Text = 0
+            txtqt.Text = 0
+            txtcapacidade.Text = 0
+            txtlastro.Text = 0
+            txtcamada.Text = 0
+            txttotal.Text = 0
+            txtponto.Text = 0
             tipopalete = 1
             txtqtentrada.Focus()
-            cb_completa_picking.Enabled = False
             habilitar()
+            cb_completa_picking.Enabled = False
 
             Exit Sub
 

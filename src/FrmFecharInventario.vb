@@ -266,7 +266,7 @@ Public Class FrmFecharInventario
                 Else
                     tipo = "EI"
                 End If
-                fnMovimentacao(CStr(codprod), tipo, CStr(diferenca), "B", 1, "Fechamento Invnetario")
+                If Not fnMovimentacao(CStr(codprod), tipo, CStr(diferenca), "B", 1, "Fechamento Invnetario") Then falhaFechamento = True
             End If
 
         End While

@@ -502,16 +502,18 @@ Partial Public Class FrmSaidaSelecao
                                 If CAPACIDADEPICKING <> nQt Then
                                     ' After both additions contQT equals the request. For example,
                                     ' with capacity 10, a row of 30 and a request of 25, contQT
-                                    ' goes 0 → 10 → 25, and later rows are skipped.
+                                    ' goes 0 → 10 → 25, the row gives 10 and then 15 and keeps 5,
+                                    ' and later rows are skipped. A row holding less than the
+                                    ' request gives what it holds.
                                     If CDbl(CAPACIDADEPICKING) < CDbl(nQt) Then
                                         'Fluxo Normal
                                         contQT += CDbl(CAPACIDADEPICKING)
-                                        AtualizaEndereco(nQt - CAPACIDADEPICKING, novoDeposito, False)
+                                        AtualizaEndereco(CAPACIDADEPICKING, novoDeposito, False)
                                         'pego a qtsaida e e pego a qt do contqt +menor que a capacidade do picking (1)
-                                        Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
+                                        Dim novoQTSaidaRestante As Double = Math.Min(CDbl(QTSaidaRestante) - contQT, CDbl(nQt - CAPACIDADEPICKING))
                                         saida_endereco(idEnderecoOrigem, CAPACIDADEPICKING + novoQTSaidaRestante, "SA", "N")
                                         'Atualizo o endereço de picking em qt do endereço - Qt menor que a capacidade do picking (novoQTSaidaRestante) 
-                                        AtualizaEndereco(nQt - novoQTSaidaRestante, novoDeposito, False)
+                                        AtualizaEndereco(novoQTSaidaRestante, novoDeposito, False)
                                         gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                         imprimir_volume(NovoidEndereco, 5)
                                         contQT += novoQTSaidaRestante
@@ -689,10 +691,10 @@ Partial Public Class FrmSaidaSelecao
                                         ' This is the same capacity-below-row case as type 5, but
                                         ' with exit code "SP".
                                         contQT += CDbl(CAPACIDADEPICKING)
-                                        AtualizaEndereco(nQt - CAPACIDADEPICKING, novoDeposito, False)
-                                        Dim novoQTSaidaRestante As Double = CDbl(QTSaidaRestante) - contQT
+                                        AtualizaEndereco(CAPACIDADEPICKING, novoDeposito, False)
+                                        Dim novoQTSaidaRestante As Double = Math.Min(CDbl(QTSaidaRestante) - contQT, CDbl(nQt - CAPACIDADEPICKING))
                                         saida_endereco(idEnderecoOrigem, CAPACIDADEPICKING + novoQTSaidaRestante, "SP", "N")
-                                        AtualizaEndereco(nQt - novoQTSaidaRestante, novoDeposito, False)
+                                        AtualizaEndereco(novoQTSaidaRestante, novoDeposito, False)
                                         gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                         imprimir_volume(NovoidEndereco, 6)
                                         contQT += novoQTSaidaRestante

@@ -269,7 +269,9 @@ Public Class FrmSituacaoInventario
                                 End If
                             End If
                             ' The grid row is marked as entered before the update runs; a failed
-                            ' update puts its status back.
+                            ' update puts its colour, Digitado and status back.
+                            Dim cor As Color = DataGridView1.CurrentRow.DefaultCellStyle.ForeColor
+                            Dim digitado As Object = DataGridView1.CurrentRow.Cells("digitado").Value
                             DataGridView1.CurrentRow.DefaultCellStyle.ForeColor = Color.Blue
                             DataGridView1.CurrentRow.Cells("digitado").Value = "S"
                             DataGridView1.CurrentRow.Cells("status").Value = "D"
@@ -297,8 +299,10 @@ Public Class FrmSituacaoInventario
 
                             Catch ex As Exception
                                 Dim msg1 As String = "ErroAtualizarEndereco"
-                                ' The count was not saved: the row goes back to its status and the
-                                ' user is told.
+                                ' The count was not saved: the row goes back to how it was shown and
+                                ' the user is told.
+                                DataGridView1.CurrentRow.DefaultCellStyle.ForeColor = cor
+                                DataGridView1.CurrentRow.Cells("digitado").Value = digitado
                                 DataGridView1.CurrentRow.Cells("status").Value = status
                                 MsgBox(msg1 & ": " & ex.Message, MsgBoxStyle.Critical)
                             End Try

@@ -1191,6 +1191,8 @@ Module Funcoes
     Public Function fnMovimentacao(ByVal codprod As String, ByVal codoper As String, ByVal qt As String, ByVal status As String, ByVal numtransacao As String, ByVal rotina As String)
         Dim varComandoSQLInsert As Object
         Dim rs As MySqlDataReader
+        ' False when either insert failed, so the caller can keep what it was posting.
+        Dim gravou As Boolean = True
 
         ' GetHostEntry runs before the Try, so a name-resolution failure propagates to the caller
         ' and neither insert runs. The equipment name written is Environment.MachineName.
@@ -1230,6 +1232,7 @@ Module Funcoes
 
         Catch ex As Exception
             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN")
+            gravou = False
         Finally
             If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
@@ -1264,12 +1267,14 @@ Module Funcoes
 
         Catch ex As Exception
             MsgBox("Algo deu errado ao gravar a movimentacao do endereco FN" & ex.ToString)
+            gravou = False
         Finally
             If rs IsNot Nothing Then rs.Close()
             conexaoMySql.Close()
             conexaoMySql.Dispose()
             MySqlConnection.ClearAllPools()
         End Try
+        Return gravou
 
     End Function
     Public Function consulta_area(ByVal codprod As String, ByVal empresa As String)
