@@ -78,7 +78,7 @@ Partial Public Class FrmSaidaSelecao
             Dim wcodbarra, wsaldo, wtipo, WcodProd, wnumcoleta, wCT As String
             Dim wcontador As Integer
             Dim wDesc As Object
-            Dim qtd_recebida As Decimal
+            Dim qtd_saida_lote As Decimal
 
             wcodbarra = txt_codprod.Text()
 
@@ -95,11 +95,11 @@ Partial Public Class FrmSaidaSelecao
                 Exit Sub
             End If
 
-            wtipo = wcodbarra.ToString().Substring(0, 1)
-            WcodProd = wcodbarra.ToString().Substring(1, 7)
-            wnumcoleta = wcodbarra.ToString().Substring(8, 8)
-            wsaldo = wcodbarra.ToString().Substring(16, 3)
-            wCT = wcodbarra.ToString().Substring(19, 1)
+            wtipo = wcodbarra.Substring(0, 1)
+            WcodProd = wcodbarra.Substring(1, 7)
+            wnumcoleta = wcodbarra.Substring(8, 8)
+            wsaldo = wcodbarra.Substring(16, 3)
+            wCT = wcodbarra.Substring(19, 1)
 
             Vnumcoleta = wnumcoleta
 
@@ -143,7 +143,7 @@ Partial Public Class FrmSaidaSelecao
                     txt_codprod.Text = leitorDataReader.Item("es1_cod")
                     txt_qtsaida.Text = leitorDataReader.Item("qtdRecebida")
                     txt_idendereco_saida.Text = leitorDataReader.Item("idendereco")
-                    qtd_recebida = leitorDataReader.Item("Saldo")
+                    qtd_saida_lote = leitorDataReader.Item("Saldo")
 
 
                     txt_descricao_produto.Text = wDesc
@@ -153,7 +153,7 @@ Partial Public Class FrmSaidaSelecao
                     lbl_descricao.Text = wDesc
                     ' Remaining quantity is received minus already out: 50 received and 20 in
                     ' saida_lote shows 30. The text is turned into a number by late binding.
-                    txt_saldo.Text = (txt_qtsaida.Text() - qtd_recebida)
+                    txt_saldo.Text = (txt_qtsaida.Text() - qtd_saida_lote)
 
                     wcontador += 1
 
@@ -191,7 +191,7 @@ Partial Public Class FrmSaidaSelecao
             Dim wcodbarra, wtipo, wnumcoleta As String
             Dim wcontador As Integer
             Dim wDesc As Object
-            Dim qtd_recebida As Decimal
+            Dim qtd_saida_lote As Decimal
 
             wcodbarra = txt_codprod.Text()
 
@@ -251,7 +251,7 @@ Partial Public Class FrmSaidaSelecao
                     txt_codprod.Text = leitorDataReader.Item("es1_cod")
                     txt_qtsaida.Text = leitorDataReader.Item("qtdRecebida")
                     txt_idendereco_saida.Text = leitorDataReader.Item("idendereco")
-                    qtd_recebida = leitorDataReader.Item("Saldo")
+                    qtd_saida_lote = leitorDataReader.Item("Saldo")
 
 
                     txt_descricao_produto.Text = wDesc
@@ -260,7 +260,7 @@ Partial Public Class FrmSaidaSelecao
                     txt_descricao_produto.Visible = True
                     lbl_descricao.Text = wDesc
                     lbl_descricao.Left = (Me.Width - lbl_descricao.Width) / 2
-                    txt_saldo.Text = (txt_qtsaida.Text() - qtd_recebida)
+                    txt_saldo.Text = (txt_qtsaida.Text() - qtd_saida_lote)
 
                     wcontador += 1
 

@@ -10,7 +10,7 @@ Partial Public Class FrmSaidaSelecao
                 ' throw before the comparison.
                 If CDbl(txt_qtsaida.Text) > CDbl(txt_saldo.Text) Then
                     ' CInt rounds the balance for display, so a balance of 10.5 shows as 10.
-                    MsgBox("Saldo Insuficiente para a saida, Saldo Atual:" & CInt(txt_saldo.Text), 16, "Saldo Produto")
+                    MsgBox("Saldo Insuficiente para a saida, Saldo Atual:" & CInt(txt_saldo.Text), MsgBoxStyle.Critical, "Saldo Produto")
                     txt_qtsaida.SelectAll()
                     txt_qtsaida.Focus()
                     Exit Sub

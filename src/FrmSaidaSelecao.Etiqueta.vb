@@ -247,9 +247,7 @@ Partial Public Class FrmSaidaSelecao
         ' transacao 11071 gives "10" "000009" "000001" "000012" "000034" "0000000000011071".
         ' PadLeft never shortens a value, so a longer part widens the string and shifts every part
         ' after it.
-        Dim r = origem.PadLeft(2, "0") & codprod.PadLeft(6, "0") & quantidade.PadLeft(6, "0") & endOrigem.PadLeft(6, "0") & endDestino.PadLeft(6, "0") & transacao.PadLeft(16, "0")
-
-        Return r
+        Return origem.PadLeft(2, "0") & codprod.PadLeft(6, "0") & quantidade.PadLeft(6, "0") & endOrigem.PadLeft(6, "0") & endDestino.PadLeft(6, "0") & transacao.PadLeft(16, "0")
     End Function
 
     ''' <summary>

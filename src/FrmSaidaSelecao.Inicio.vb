@@ -1,7 +1,6 @@
 Imports System.Text
 Imports System.IO
 Imports MySql.Data.MySqlClient
-Imports ElleNia.Conexao
 
 Partial Public Class FrmSaidaSelecao
     Inherits System.Windows.Forms.Form
@@ -84,7 +83,7 @@ Partial Public Class FrmSaidaSelecao
         lbl_tipo_endereco.ResetText()
         lbl_codbarras.ResetText()
         txt_deposito.ResetText()
-        ' These are shared values outside this form. They are cleared so the previous exit's
+        ' These are form-level fields. They are cleared so the previous exit's
         ' address and collection number do not carry into the next one.
         EnderecoCompleto = ""
         txt_deposito.Enabled = False
@@ -117,9 +116,9 @@ Partial Public Class FrmSaidaSelecao
 
 
     Private Sub Txt_codprod_KeyDown(sender As Object, e As KeyEventArgs) Handles txt_codprod.KeyDown
-        ' Key code 13 is Enter. Enter and Tab both load the product, and suppressing the key keeps
+        ' Enter and Tab both load the product, and suppressing the key keeps
         ' it from acting on the text box.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             carregar_produto()
         End If

@@ -361,12 +361,12 @@ Partial Public Class FrmSaidaSelecao
     ''' unset with no message.
     ''' </summary>
     Sub atualiza_devolucao_linear()
-        Dim updateEstornoWMS = "UPDATE ellenia.nl_cppedcompra set devolucaowms = 'S' WHERE codprecomprai = @id"
+        Dim updateDevolucaoWMS = "UPDATE ellenia.nl_cppedcompra set devolucaowms = 'S' WHERE codprecomprai = @id"
         Try
 
 
             conexaoMySql = New MySqlConnection(stringConexao)
-            comandoMySQl = New MySqlCommand(updateEstornoWMS, conexaoMySql)
+            comandoMySQl = New MySqlCommand(updateDevolucaoWMS, conexaoMySql)
             comandoMySQl.Parameters.AddWithValue("@id", "0" & Vnumcoleta)
             conexaoMySql.Close()
             conexaoMySql.Open()

@@ -125,7 +125,7 @@ Partial Public Class FrmSaidaSelecao
                     ' only after all of them.
                     If ProxMenor = True Then
                         numtransacao = retorna_transacao()
-                        saida_endereco(CStr(txt_idendereco_saida.Text), txt_qtsaida.Text, "SS", "S")
+                        saida_endereco(txt_idendereco_saida.Text, txt_qtsaida.Text, "SS", "S")
                         entrada_endereco(NovoEndereceDeposito, txt_qtsaida.Text, "ES")
                         ' The second argument is the operation number of this branch.
                         imprimir_volume(NovoEndereceDeposito, 1)
@@ -491,14 +491,14 @@ Partial Public Class FrmSaidaSelecao
                             idEnderecoOrigem = (leitorDataReader("idendereco")).ToString
 
                             'se quantidade da saida for menor ou igual a quanitdade já adicionada Continua
-                            If CDbl(QTSaidaRestante) <= CDbl(contQT) Then
+                            If CDbl(QTSaidaRestante) <= contQT Then
                                 'objetivo aqui é atualizar o PICKING
 
                             Else
 
                                 ' There are three cases. Capacity is below the row quantity,
                                 ' capacity is above it, or the two are equal. When they are equal,
-                                ' the whole row is taken at 457.
+                                ' the whole row is taken.
                                 If CAPACIDADEPICKING <> nQt Then
                                     ' After both additions contQT equals the request. For example,
                                     ' with capacity 10, a row of 30 and a request of 25, contQT
@@ -546,7 +546,7 @@ Partial Public Class FrmSaidaSelecao
                                                 imprimir_volume(NovoidEndereco, 5)
                                                 Exit While
                                             End If
-                                            contQT = CDbl(contQT) + nQt
+                                            contQT = contQT + nQt
                                             'como ja possuo a capacidade do picking 
                                             saida_endereco(idEnderecoOrigem, nQt, "SA", "N")
                                             AtualizaEndereco(nQt, novoDeposito, True)
@@ -556,7 +556,7 @@ Partial Public Class FrmSaidaSelecao
                                     End If
                                 Else
                                     ' The row holds exactly the capacity, so all of it is moved.
-                                    contQT = CDbl(contQT) + nQt
+                                    contQT = contQT + nQt
                                     saida_endereco(idEnderecoOrigem, nQt, "SA", "N")
                                     gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                     imprimir_volume(NovoidEndereco, 5)
@@ -682,7 +682,7 @@ Partial Public Class FrmSaidaSelecao
                             idEnderecoOrigem = (leitorDataReader("idendereco")).ToString
 
                             'se quantidade da saida for menor ou igual a quanitdade já adicionada Continua
-                            If CDbl(QTSaidaRestante) <= CDbl(contQT) Then
+                            If CDbl(QTSaidaRestante) <= contQT Then
                                 'objetivo aqui é atualizar o PICKING
                             Else
 
@@ -721,7 +721,7 @@ Partial Public Class FrmSaidaSelecao
                                                 imprimir_volume(NovoidEndereco, 6)
                                                 Exit While
                                             Else
-                                                contQT = CDbl(contQT) + nQt
+                                                contQT = contQT + nQt
                                                 'como ja possuo a capacidade do picking 
                                                 saida_endereco(idEnderecoOrigem, nQt, "SP", "N")
                                                 AtualizaEndereco(nQt, novoDeposito, True)
@@ -731,7 +731,7 @@ Partial Public Class FrmSaidaSelecao
                                         End If
                                     End If
                                 Else
-                                    contQT = CDbl(contQT) + nQt
+                                    contQT = contQT + nQt
                                     saida_endereco(idEnderecoOrigem, nQt, "SP", "N")
                                     gravar_Ordem_Servico(idEnderecoOrigem, NovoidEndereco)
                                     imprimir_volume(NovoidEndereco, 5)
