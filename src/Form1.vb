@@ -189,7 +189,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        varParam = Split(Microsoft.VisualBasic.Command().ToString, " ")
+        varParam = Split(Microsoft.VisualBasic.Command(), " ")
 
 
         lbl_titulo.Text = "IMPORTAR XLS OFERTA"

@@ -3,14 +3,13 @@ Imports System.IO
 Public Class FrmAtualizarExeEnderecamento
     Private Sub FrmAtualizarExeEnderecamento_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim srcPath As Object = Application.StartupPath + "\ellenia2.exe"
-        Dim targetDir As Object = Application.StartupPath + "\ellenia.exe"
+        Dim targetPath As Object = Application.StartupPath + "\ellenia.exe"
 
         ' The copy must finish before Shell so the started process runs the copied file. Both
         ' paths name files, so they are copied as a file, not as folders.
-        File.Copy(srcPath, targetDir, True)
-        Dim sFile As Object = Application.StartupPath + "\ellenia.exe"
+        File.Copy(srcPath, targetPath, True)
 
-        Shell(sFile, AppWinStyle.MinimizedFocus)
+        Shell(targetPath, AppWinStyle.MinimizedFocus)
 
         Me.Close()
 
@@ -61,9 +60,7 @@ Public Class FrmAtualizarExeEnderecamento
         ' The script runs only when Dir finds it.
         If Dir(stringDestinationPath) = Nothing Then
         Else
-            Dim sFile As Object = Application.StartupPath + "\atualiza_eMidia.bat "
-
-            Shell(sFile, AppWinStyle.MinimizedFocus)
+            Shell(stringDestinationPath, AppWinStyle.MinimizedFocus)
         End If
 
 

@@ -151,11 +151,7 @@ Public Class FrmEnderecamento
             If Dir(sArquivo) = vbNullString Then
             Else
 
-                Dim shell1 As Object
-
-                shell1 = Application.StartupPath & "\atualizador.exe "
-
-                Shell(shell1, vbMinimizedFocus)
+                Shell(sArquivo, vbMinimizedFocus)
                 Me.Dispose()
                 Exit Sub
 
@@ -165,7 +161,7 @@ Public Class FrmEnderecamento
 
         '------------------------------
 
-        varParam = Split(Command().ToString, " ")
+        varParam = Split(Command(), " ")
         Dim args() As String = Environment.GetCommandLineArgs
 
         arquivo_ini()
@@ -1092,7 +1088,7 @@ Public Class FrmEnderecamento
 
         Dim criterio As String
         Dim enderecosaida As String
-        Dim valorstring
+        Dim gravou
         Dim lsdtval
 
         Try
@@ -1182,7 +1178,7 @@ Public Class FrmEnderecamento
             leitorDataReader = comandoMySQl.ExecuteReader()
 
             alocado = True
-            valorstring = True
+            gravou = True
 
 
         Catch ex As Exception
@@ -1244,7 +1240,7 @@ Public Class FrmEnderecamento
 
         End Try
 
-        Return valorstring
+        Return gravou
     End Function
 
     Sub frnEtiqueta()

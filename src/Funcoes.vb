@@ -291,7 +291,7 @@ Module Funcoes
         Dim varTipo As Boolean = True
         Dim varComandoSQLSelectLABEL As String
         Dim varComandoSQLSelect As String
-        Dim vardata As Object
+        Dim varQtPicking As Object
         Dim varPickingEncontrado As String = "N"
 
         ' With limit 1 at most one picking row comes back. Without ORDER BY, the choice among
@@ -327,7 +327,7 @@ Module Funcoes
                 nivel = leitorDataReader.Item("nivel")
                 apto = leitorDataReader.Item("apto")
                 deposito = leitorDataReader.Item("deposito")
-                vardata = leitorDataReader.Item("qt").ToString
+                varQtPicking = leitorDataReader.Item("qt").ToString
                 NovoidEndereco = leitorDataReader.Item("idendereco")
                 codfilial = leitorDataReader.Item("codfilial")
                 EnderecoCompleto = montar_endereco(rua, predio, nivel, apto, deposito)
