@@ -47,8 +47,8 @@ Public Class FrmAberturaInventarioRot
 
         cb_localizacao.Items.Clear()
         cb_localizacao.Refresh()
-        ' The placeholder is only text, not an item, so adding without choosing an area uses this
-        ' text.
+        ' The placeholder is only text, not an item, so adding without choosing an area is
+        ' refused.
         cb_localizacao.Text = "[SELECIONE A ÁREA...]"
 
         ' pega as areas disponiveis
@@ -821,11 +821,11 @@ Public Class FrmAberturaInventarioRot
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim row As DataRow = dset_area.Tables(0).NewRow
-        Dim Var_produto As String
+        Dim Var_rua As String
         ' An empty street box adds "" as an entry, since AllowDBNull only rejects null. A second
         ' empty add is rejected as a duplicate.
-        Var_produto = txt_rua.Text
-        row.ItemArray = New Object() {Var_produto}
+        Var_rua = txt_rua.Text
+        row.ItemArray = New Object() {Var_rua}
         Try
             dset_area.Tables(0).Rows.Add(row)
             txt_rua.Focus()

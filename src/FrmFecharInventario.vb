@@ -113,7 +113,7 @@ Public Class FrmFecharInventario
     ''' </summary>
     Sub carregar_pendencias()
         Dim sql As String
-        Dim salasunidade As Object
+        Dim qtd_itens As Object
         ' COUNT with no GROUP BY always returns exactly one row, so the loop runs once and gives 0
         ' when nothing matches.
         sql = "SELECT count(DISTINCT codprod) itens FROM inventario WHERE STATUS = 'A' and codprod <> 0"
@@ -123,7 +123,7 @@ Public Class FrmFecharInventario
             conexaoMySql1.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
             Do While leitorDataReader.Read
-                salasunidade = leitorDataReader("itens")
+                qtd_itens = leitorDataReader("itens")
             Loop
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
@@ -134,8 +134,8 @@ Public Class FrmFecharInventario
 
         ' A count above zero shows the number, warns the user and disables btn_fechar. Zero resets
         ' the label to "0000" and enables it.
-        If salasunidade > 0 Then
-            lbl_pendencias.Text = salasunidade
+        If qtd_itens > 0 Then
+            lbl_pendencias.Text = qtd_itens
             MsgBox("Este inventário não pode ser fechado, favor Verifica", vbCritical, "Atenção")
             btn_fechar.Enabled = False
 
@@ -152,7 +152,7 @@ Public Class FrmFecharInventario
     ''' </summary>
     Sub carregar_finalizados()
         Dim sql As String
-        Dim salasunidade As Object
+        Dim qtd_itens As Object
         sql = "SELECT count(DISTINCT codprod) itens FROM inventario WHERE STATUS = 'O'"
         Try
             conexaoMySql1 = New MySqlConnection(stringConexao)
@@ -160,7 +160,7 @@ Public Class FrmFecharInventario
             conexaoMySql1.Open()
             leitorDataReader = comandoMySQl.ExecuteReader()
             Do While leitorDataReader.Read
-                salasunidade = leitorDataReader("itens")
+                qtd_itens = leitorDataReader("itens")
             Loop
         Catch ex As Exception
             MessageBox.Show("Erro  :" & ex.Message)
@@ -169,8 +169,8 @@ Public Class FrmFecharInventario
             conexaoMySql1.Close()
         End Try
 
-        If salasunidade > 0 Then
-            Label3.Text = salasunidade
+        If qtd_itens > 0 Then
+            Label3.Text = qtd_itens
         Else
             Label3.Text = "0000"
         End If
@@ -274,8 +274,7 @@ Public Class FrmFecharInventario
         conexao.Close()
         ' Location movements must be generated while inventario still holds the counted rows and
         ' before atualiza_enderecos overwrites endereco with the counted values.
-        Dim cCodprod As String = ""
-        gerarMovimentoEndereco(cCodprod)
+        gerarMovimentoEndereco("")
         atualiza_enderecos()
 
         ' gerar_historico copies every inventario row, and limpar_tabela then deletes them all.
@@ -338,8 +337,8 @@ Public Class FrmFecharInventario
                 lbl_status.Refresh()
 
                 ' This inner Try keeps the loop going when one location fails, for example when
-                ' CDbl meets a NULL qt. Only a message is shown, and the remaining rows are still
-                ' written.
+                ' CDbl meets a NULL qt. A message is shown and the close is marked as failed, and
+                ' the remaining rows are still written.
                 Try
                     Dim comandoSQl
                     ' A row whose location has no match in endereco updates nothing and raises no
@@ -733,8 +732,7 @@ Public Class FrmFecharInventario
         End Try
 
 
-        ' The reserve pass follows the same rules, but each location query gets its own
-        ' connection.
+        ' The reserve pass follows the same rules.
         lbl_status.Text = "Gerando Movimentação dos Pulmões... Aguarde!!!"
         lbl_status.Refresh()
         sql = "SELECT DEPOSITO, DATA, RUA, PREDIO, NIVEL, APTO, CODPROD, QT, CONTADOR, LADO, STATUS, TIPOENDER, DATAVALIDADE
