@@ -66,8 +66,8 @@ Public Class FrmAbastecerItem
 				txtapto.Text = leitorDataReader("apto")
 				txtdeposito.Text = leitorDataReader("deposito")
 				txt_saldo_picking.Text = leitorDataReader("quantidade").ToString
-				Dim td = leitorDataReader("idendereco").ToString
-				If td > "0" Then
+				Dim idEndereco = leitorDataReader("idendereco").ToString
+				If idEndereco > "0" Then
 				Else
 
 				End If

@@ -251,7 +251,7 @@ Public Class FrmAberturaEndereco
 
         ' Total counts every predio in the range, even when only the even or odd side is chosen.
         ' For example, rua 1..2, predio 1..4, nivel 0..1 and apto 1..3 give 2 * 4 * 2 * 3 = 48.
-        Total = CDec(((nu_rua_final.Value - nu_rua_inicio.Value) + 1) * ((nu_predio_fim.Value - nu_predio_inicio.Value) + 1) * ((nu_nivel_fim.Value - nu_nivel_inicio.Value) + 1) * ((nu_ap_fim.Value - nu_ap_inicio.Value) + 1))
+        Total = ((nu_rua_final.Value - nu_rua_inicio.Value) + 1) * ((nu_predio_fim.Value - nu_predio_inicio.Value) + 1) * ((nu_nivel_fim.Value - nu_nivel_inicio.Value) + 1) * ((nu_ap_fim.Value - nu_ap_inicio.Value) + 1)
 
 
         ProgressBar1.Minimum = 0
@@ -403,7 +403,7 @@ Public Class FrmAberturaEndereco
             conexaoMySql.Open()
 
             leitorDataReader = comandoMySQl.ExecuteReader()
-            ProgressBar1.Value = Convert.ToInt32(CDec((contador / Total)) * 100)
+            ProgressBar1.Value = Convert.ToInt32((contador / Total) * 100)
 
             ProgressBar1.Refresh()
 

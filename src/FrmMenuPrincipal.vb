@@ -96,9 +96,9 @@ Public Class FrmMenuPrincipal
     Private Sub ManutençãoEndereçoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManutençãoEndereçoToolStripMenuItem.Click
         Dim lsLocalAplicativo As Object
         ' Spaces in the user name become underscores so the name reaches the tool as a single
-        ' argument. Shell style 2 starts it minimized with focus and returns without waiting.
+        ' argument. Shell starts it minimized with focus and returns without waiting.
         lsLocalAplicativo = (Application.StartupPath & "\wms\WMSMANUTEND.exe" & " 19832306 " & Replace(FrmLogin.var_usuario, " ", "_"))
-        Shell(lsLocalAplicativo, 2)
+        Shell(lsLocalAplicativo, AppWinStyle.MinimizedFocus)
     End Sub
 
     Private Sub EtiquetaPickingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EtiquetaPickingToolStripMenuItem.Click
@@ -121,7 +121,7 @@ Public Class FrmMenuPrincipal
     Private Sub EtiquetaPulmãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EtiquetaPulmãoToolStripMenuItem.Click
         Dim lsLocalAplicativo As Object
         lsLocalAplicativo = (Application.StartupPath & "\wms\EtiquetaPulmao.exe" & " 19832306 " & Replace(FrmLogin.var_usuario, " ", "_"))
-        Shell(lsLocalAplicativo, 2)
+        Shell(lsLocalAplicativo, AppWinStyle.MinimizedFocus)
 
     End Sub
 
@@ -351,13 +351,13 @@ Public Class FrmMenuPrincipal
     Private Sub ImprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripMenuItem.Click
         Dim lsLocalAplicativo As Object
         lsLocalAplicativo = (Application.StartupPath & "\wms\Inventario.exe" & " 19832306 " & Replace(FrmLogin.var_usuario, " ", "_"))
-        Shell(lsLocalAplicativo, 2)
+        Shell(lsLocalAplicativo, AppWinStyle.MinimizedFocus)
     End Sub
 
     Private Sub DigitarInventarioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DigitarInventarioToolStripMenuItem.Click
         Dim lsLocalAplicativo As Object
         lsLocalAplicativo = (Application.StartupPath & "\wms\DigitacaoInventario.exe" & " 19832306 " & Replace(FrmLogin.var_usuario, " ", "_"))
-        Shell(lsLocalAplicativo, 2)
+        Shell(lsLocalAplicativo, AppWinStyle.MinimizedFocus)
     End Sub
 
     Private Sub SituaçãoInventárioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SituaçãoInventárioToolStripMenuItem.Click

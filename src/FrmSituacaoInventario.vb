@@ -34,7 +34,7 @@ Public Class FrmSituacaoInventario
 
         conexaoMySql = New MySqlConnection(stringConexao)
         carregar()
-        carregar_RUA()
+        carregar_contagem()
     End Sub
 
     ''' <summary>
@@ -257,15 +257,15 @@ Public Class FrmSituacaoInventario
                             Exit Sub
                         Else
                             If codprod <> codprodoriginal Then
-                                Dim estoque = consulta_produto(codprod)
+                                Dim descricao = consulta_produto(codprod)
                                 ' consulta_produto returns an empty string both when no product
                                 ' matches and when the lookup fails, so either case counts as not
                                 ' found. The new codprod then stays in the grid but is not saved.
-                                If Trim(estoque.ToString.Length) = 0 Then
+                                If Trim(descricao.ToString.Length) = 0 Then
                                     MsgBox("Produto não Localizado.", MsgBoxStyle.Critical, "Atenção")
                                     Exit Sub
                                 Else
-                                    DataGridView1.CurrentRow.Cells("descricao").Value = estoque
+                                    DataGridView1.CurrentRow.Cells("descricao").Value = descricao
                                 End If
                             End If
                             ' The grid row is marked as entered before the update runs; a failed
@@ -356,7 +356,7 @@ Public Class FrmSituacaoInventario
     ''' <summary>
     ''' Fills cb_contagem with the count rounds, after its placeholder.
     ''' </summary>
-    Public Sub carregar_RUA()
+    Public Sub carregar_contagem()
 
         cb_contagem.Items.Clear()
         cb_contagem.Items.Add("[SELECIONE A CONTAGEM]")
