@@ -1,4 +1,4 @@
-''' <summary>J17 Abastecer Picking, with FrmAbastecerItem and FrmCriarEndereco.</summary>
+''' <summary>Abastecer Picking, with FrmAbastecerItem and FrmCriarEndereco.</summary>
 Public Class AbastecimentoTests
     Inherits TesteComMenu
 
@@ -50,7 +50,7 @@ Public Class AbastecimentoTests
                      Db.Valor("SELECT group_concat(concat_ws(':', codendereco, codprod, codoper, qt) SEPARATOR ' ') FROM fentania.movend").ToString.Split(" "c).OrderBy(Function(x) x))
         Assert.Equal("2>1:10:ALFACE 3>1:15:ALFACE", Db.Valor("SELECT group_concat(concat(idendereco, '>', idenderecod, ':', qt + 0, ':', descricao) ORDER BY idendereco SEPARATOR ' ') FROM fentania.ordemservico WHERE numabastecimento = @p0 AND codprod = 40", numtrans))
         Assert.Equal("40:30:1:2026-03-10 42:2:4:2026-03-10", Db.Valor("SELECT group_concat(concat_ws(':', codprod, quantidade, idendereco, data_lista) ORDER BY codprod SEPARATOR ' ') FROM fentania.abastecimento_item WHERE numtransacao = @p0", numtrans))
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
@@ -106,7 +106,7 @@ Public Class AbastecimentoTests
                End Sub)
         Assert.Equal({"Deseja realmente Criar este endereco?", "Criado Endereço com Sucesso"}, Mensagens)
         Assert.Equal("1 10 1 0 3 AP A O", Db.Valor("SELECT concat_ws(' ', deposito, rua, predio, nivel, apto, tipoender, area, situacao) FROM fentania.endereco WHERE codprod = 41"))
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class

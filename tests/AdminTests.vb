@@ -1,4 +1,4 @@
-''' <summary>J3 user grants, J4 mobile operators.</summary>
+''' <summary>User grants and mobile operators.</summary>
 Public Class AdminTests
     Inherits TesteComMenu
 
@@ -71,7 +71,7 @@ Public Class AdminTests
         Assert.StartsWith("ANA 100 1111|JOAO PAULO 200 2222|PEDRO 300 ",
                           Db.Valor("SELECT group_concat(concat(nome, ' ', matricula, ' ', senha) ORDER BY id SEPARATOR '|') FROM fentania.usuario"))
         Assert.Equal(New String() {"Gravado com Sucesso", "Gravado com Sucesso"}, Mensagens)
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>J6 put-away: the next received pallet, reprints, no free address; and the A and P starts.</summary>
+''' <summary>Put-away: the next received pallet, reprints, no free address; and the A and P starts.</summary>
 Public Class EnderecamentoTests
     Inherits TesteComMenu
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>J5 opening addresses, J8 picking and reserve labels.</summary>
+''' <summary>Opening addresses, and picking and reserve labels.</summary>
 Public Class EnderecoTests
     Inherits TesteComMenu
 
@@ -75,7 +75,7 @@ Public Class EnderecoTests
         Dim zpl = File.ReadAllText("impressora.zpl")
         Assert.Contains("MELAO", zpl)
         Assert.Contains("^FD7000000012^FS", zpl)
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
@@ -102,7 +102,7 @@ Public Class EnderecoTests
         Assert.Contains("^FDEndereço Pulmão^FS", zpl)
         Assert.Contains("^FD   000022^FS", zpl)
         Assert.DoesNotContain("000021", zpl)
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class

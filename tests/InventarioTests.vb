@@ -1,4 +1,4 @@
-''' <summary>J14 opening a count, J15 its situation, J16 closing it; and the flow through the three.</summary>
+''' <summary>Opening a count, its situation and closing it; and the flow through the three.</summary>
 Public Class InventarioTests
     Inherits TesteComMenu
 

@@ -2,7 +2,7 @@ Imports System.IO
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>J1 log in, J2 main menu, J9 the suite's other programs.</summary>
+''' <summary>Log in, the main menu and the suite's other programs.</summary>
 Public Class MenuTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>J7 product parameters, J10 product query, J11 put-away movements, J18 separation list, J19 dashboard.</summary>
+''' <summary>Product parameters, product query, put-away movements, separation list and dashboard.</summary>
 Public Class ProdutoTests
     Inherits TesteComMenu
 
@@ -82,7 +82,7 @@ Public Class ProdutoTests
                    Disparar(tela.dg_produtos, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
                End Sub)
         Assert.Equal({"1.5.1.1.1.10", "1.5.1.2.1.15"}, enderecos)
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 

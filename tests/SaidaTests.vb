@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>J12 Saída Passação, one test a type as the screen leads the user, and J13 the stock lists.</summary>
+''' <summary>Saída Passação, one test a type as the screen leads the user, and the stock lists.</summary>
 Public Class SaidaTests
     Inherits TesteComMenu
 
@@ -68,7 +68,7 @@ Public Class SaidaTests
         Assert.Contains("01.0010.0002.00.0001", File.ReadAllText("impressora.zpl"))
         Assert.Equal("Executado com Sucesso", Mensagens.Last())
         Ui.Run(Sub() Assert.Equal("", Telas.FrmSaidaSelecao.txt_codprod.Text))
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
@@ -82,7 +82,7 @@ Public Class SaidaTests
         Assert.Equal("101:70:SS:8 103:70:ES:8", Movimentos())
         Assert.Equal("101>103:8", Ordens())
         UmaTransacao()
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
@@ -146,7 +146,7 @@ Public Class SaidaTests
         Transferir("5", "1", "70", "10")
         Assert.Equal("101:20 102:30 103:0 104:0 105:0 106:5 107:4", Quantidades())
         Assert.Equal("105:70:SA:6 106:70:SA:4 102:70:EP:10", Movimentos())
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
@@ -162,7 +162,7 @@ Public Class SaidaTests
         Transferir("6", "", "70", "10")
         Assert.Equal("101:45 102:5 103:0 104:0 105:0 106:5 107:4", Quantidades())
         Assert.Equal("105:70:SP:6 106:70:SP:4 101:70:EP:10", Movimentos())
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 
@@ -212,7 +212,7 @@ Public Class SaidaTests
                    Clicar(lista.Button2)
                    Assert.Equal(7.0, lista.DataGridView1.Rows(0).Cells("Quantidade").Value)
                End Sub)
-        ' The job leaves no connection of its own open.
+        ' The program leaves no connection of its own open.
         Assert.True(Db.Abertas(abertas) <= abertas)
     End Sub
 End Class
